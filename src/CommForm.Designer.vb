@@ -122,10 +122,10 @@ Partial Class CommForm
     Me.Label14 = New Microsoft.VisualBasic.Compatibility.VB6.LabelArray(Me.components)
     Me.Label2 = New Microsoft.VisualBasic.Compatibility.VB6.LabelArray(Me.components)
     Me.Label5 = New Microsoft.VisualBasic.Compatibility.VB6.LabelArray(Me.components)
-    Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
-    Me.SerialPort2 = New System.IO.Ports.SerialPort(Me.components)
-    Me.SerialPort3 = New System.IO.Ports.SerialPort(Me.components)
-    Me.SerialPort4 = New System.IO.Ports.SerialPort(Me.components)
+    Me.SerialPort1 = New Stubs.PolledSerialPort(Me.components)
+    Me.SerialPort2 = New Stubs.PolledSerialPort(Me.components)
+    Me.SerialPort3 = New Stubs.PolledSerialPort(Me.components)
+    Me.SerialPort4 = New Stubs.PolledSerialPort(Me.components)
     Me.cmbPortName1 = New System.Windows.Forms.ComboBox()
     Me.cmbPortName2 = New System.Windows.Forms.ComboBox()
     Me.cmbPortName3 = New System.Windows.Forms.ComboBox()
@@ -876,10 +876,10 @@ Partial Class CommForm
     Me.PerformLayout()
 
   End Sub
-  Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
-  Friend WithEvents SerialPort2 As System.IO.Ports.SerialPort
-  Friend WithEvents SerialPort3 As System.IO.Ports.SerialPort
-  Friend WithEvents SerialPort4 As System.IO.Ports.SerialPort
+  Friend WithEvents SerialPort1 As Stubs.PolledSerialPort
+  Friend WithEvents SerialPort2 As Stubs.PolledSerialPort
+  Friend WithEvents SerialPort3 As Stubs.PolledSerialPort
+  Friend WithEvents SerialPort4 As Stubs.PolledSerialPort
   Friend WithEvents cmbPortName1 As System.Windows.Forms.ComboBox
   Friend WithEvents cmbPortName2 As System.Windows.Forms.ComboBox
   Friend WithEvents cmbPortName3 As System.Windows.Forms.ComboBox

@@ -49,11 +49,11 @@ Friend Class Form02
                 stsL = RS_wrt(RSAdrs(GP), ":TRIG:MODE SING;*OPC?")
 
                 ''反し終了まで待つ
-                KDTim = Timer
+                KDTim = DateAndTime.Timer
                 RS_BCls(GP)
                 Do
                     stemp = RS_T_Red(GP)
-                Loop Until stemp = "1" Or Math.Abs(Timer - KDTim) > 0.5
+                Loop Until stemp = "1" Or Math.Abs(DateAndTime.Timer - KDTim) > 0.5
             Next GP
 
 
@@ -177,7 +177,7 @@ Friend Class Form02
 
                 Do
                     stemp = RS_T_Red(GPIBCH(ChNo))
-                Loop Until stemp = "1" Or Math.Abs(Timer - Wv) > 5
+                Loop Until stemp = "1" Or Math.Abs(DateAndTime.Timer - Wv) > 5
 
                 ' Once the next channel is unused or sits on another recorder, that recorder's
                 ' channel count is complete. More than two displayed channels select DUAL,
@@ -191,10 +191,10 @@ Friend Class Form02
                     End If
                     stsL = RS_wrt(GPIBCH(ChNo), ":CONF:TDIV " & T_Div & "E-3;:CONF:SHOT " & S_Div & ";:CONF:FORM " & fom & ";:DISP:XMAG X1_2;*OPC?")
                     koe = 0
-                    Wv = Timer
+                    Wv = DateAndTime.Timer
                     Do
                         stemp = RS_T_Red(GPIBCH(ChNo))
-                    Loop Until stemp = "1" Or Math.Abs(Timer - Wv) > 5
+                    Loop Until stemp = "1" Or Math.Abs(DateAndTime.Timer - Wv) > 5
 
                 End If
             End If
@@ -211,16 +211,16 @@ Friend Class Form02
 
 
             stsL = RS_wrt(GPIBCH(Ix), ":UNIT:POSI CH" & CH(Ix) & ",50;*OPC?")
-            Wv = Timer
+            Wv = DateAndTime.Timer
             Do
                 stemp = RS_T_Red(GPIBCH(Ix))
-            Loop Until stemp = "1" Or Math.Abs(Timer - Wv) > 5
+            Loop Until stemp = "1" Or Math.Abs(DateAndTime.Timer - Wv) > 5
 
             stsL = RS_wrt(GPIBCH(Ix), ":TRIG:KIND CH" & CH(Ix) & ",OFF;*OPC?")
-            Wv = Timer
+            Wv = DateAndTime.Timer
             Do
                 stemp = RS_T_Red(GPIBCH(Ix))
-            Loop Until stemp = "1" Or Math.Abs(Timer - Wv) > 5
+            Loop Until stemp = "1" Or Math.Abs(DateAndTime.Timer - Wv) > 5
 
         Next Ix
 
@@ -239,18 +239,18 @@ Friend Class Form02
                 stsL = RS_wrt(RSAdrs(GP), ":TRIG:EXTE ON;*OPC?")
             End If
 
-            Wv = Timer
+            Wv = DateAndTime.Timer
             RS_BCls(GP)
             Do
                 stemp = RS_T_Red(GP)
-            Loop Until stemp = "1" Or Math.Abs(Timer - Wv) > 3
+            Loop Until stemp = "1" Or Math.Abs(DateAndTime.Timer - Wv) > 3
 
             stsL = RS_wrt(RSAdrs(GP), ":TRIG:MODE SING;:TRIG:PRET 5;*OPC?")
-            Wv = Timer
+            Wv = DateAndTime.Timer
             RS_BCls(GP)
             Do
                 stemp = RS_T_Red(GP)
-            Loop Until stemp = "1" Or Math.Abs(Timer - Wv) > 3
+            Loop Until stemp = "1" Or Math.Abs(DateAndTime.Timer - Wv) > 3
         Next GP
 
         'test逆相
@@ -286,11 +286,11 @@ Friend Class Form02
             Wait(2000)
             stsL = RS_wrt(RSAdrs(0), ":STAR;:STOP;*OPC?")
 
-            Wv = Timer
+            Wv = DateAndTime.Timer
             RS_BCls(0)
             Do
                 stemp = RS_T_Red(0)
-            Loop Until stemp = "1" Or Math.Abs(Timer - Wv) > 4
+            Loop Until stemp = "1" Or Math.Abs(DateAndTime.Timer - Wv) > 4
 
             Visible = True
             Form01.Cursor = Cursors.WaitCursor
@@ -524,11 +524,11 @@ Friend Class Form02
         If STAop > 0 Then 'test
             stsL = RS_wrt(RSAdrs(GP), ":STAR;STOP;*OPC?")
 
-            Wv = Timer
+            Wv = DateAndTime.Timer
             RS_BCls(0)
             Do
                 stemp = RS_T_Red(GP)
-            Loop Until stemp = "1" Or Math.Abs(Timer - Wv) > 0.5
+            Loop Until stemp = "1" Or Math.Abs(DateAndTime.Timer - Wv) > 0.5
 
         End If
 

@@ -3,7 +3,7 @@ Option Explicit On
 Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Imports System.Math
 Partial Module Module1
-    Public Const pi As Single = 3.1415925 : Public k2 As Short
+    Public k2 As Short
 	''' <summary>
 	''' Adds stim minutes to date dtf ("yy-mm-dd") and time htf ("hh:mm"), returns the new date and
 	''' writes the new time back into htf. E.g. "23-01-31" "23:50" + 15 gives "23-02-01" and "00:05"

@@ -6,7 +6,6 @@ Imports Microsoft.VisualBasic.Compatibility
 Partial Module Module1
  
     Private f As Single
-    Public Const pi As Single = 3.1415925
 
 
 	''' <summary>
