@@ -1,0 +1,59 @@
+Imports System.Globalization
+Imports System.Reflection
+Imports System.Threading
+Imports H88xxRS_Net
+
+' テストの下ごしらえ: 記録計スタンドインの起動、イベントの発生、メッセージボックスの応答
+Module Helpers
+    Public ReadOnly Root As String = FindRoot()
+
+    Private Function FindRoot() As String
+        Dim d As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until IO.File.Exists(IO.Path.Combine(d, "stubs", "recorders.sh"))
+            d = IO.Path.GetDirectoryName(d.TrimEnd("/"c))
+        Loop
+        Return d
+    End Function
+
+    ' The program was written for a Japanese desktop: dates as yyyy/MM/dd.
+    Public Sub JapaneseCulture()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("ja-JP")
+    End Sub
+
+    ' recorders.sh の引数 (MODEL:OPTIONS:WAVEFILE ...) で記録計を /dev/ttyS8 から立てる
+    Public Sub StartRecorders(ParamArray specs() As String)
+        Run("bash", """" & Root & "/stubs/recorders.sh"" " & String.Join(" ", specs))
+    End Sub
+
+    Public Function Run(ByVal exe As String, ByVal args As String, Optional ByVal env As String = Nothing) As Integer
+        Dim psi As New ProcessStartInfo(exe, args) With {.UseShellExecute = False}
+        If env IsNot Nothing Then
+            For Each kv As String In env.Split(";"c)
+                psi.EnvironmentVariables(kv.Split("="c)(0)) = kv.Substring(kv.IndexOf("="c) + 1)
+            Next
+        End If
+        Using p As Process = Process.Start(psi)
+            If Not p.WaitForExit(600000) Then p.Kill()
+            Return p.ExitCode
+        End Using
+    End Function
+
+    Public Sub Raise(ByVal ctl As Control, ByVal name As String)
+        GetType(Control).GetMethod("On" & name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {EventArgs.Empty})
+    End Sub
+
+    ' 次に開くメッセージボックスを閉じ、その本文を返す仕掛け (モーダルループの中でタイマーが回る)
+    Public Function AnswerMessageBoxes(ByVal said As List(Of String)) As Windows.Forms.Timer
+        Dim t As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then
+                                       said.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)) & f.Text)
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+End Module
