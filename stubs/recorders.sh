@@ -4,6 +4,7 @@
 # given) and whose other end is the stand-in's standard input and output. It builds the stand-in
 # and the pty shim (ptyshim.c, to be preloaded into the program) when they are missing.
 #   stubs/recorders.sh MODEL:OPTIONS:WAVEFILE ...   e.g. stubs/recorders.sh 8835:1,1,1,1,:stubs/wave.txt
+#   stubs/recorders.sh none        (a cable with no recorder at its end)
 #   stubs/recorders.sh stop
 # The stand-ins share one trigger cable and log the commands they receive in $RECORDER_DIR
 # (default /tmp/recorders): trigger, ttyS<n>.log.
@@ -20,10 +21,15 @@ exe="$here/Recorder/bin/Debug/net48/Recorder.exe"
 [ -f "$exe" ] || dotnet build -v q "$here/Recorder" >/dev/null
 n=8
 for spec in "$@"; do
-  model=${spec%%:*}; rest=${spec#*:}; opts=${rest%%:*}; wave=$(realpath "${rest#*:}")
-  printf '#!/bin/sh\nexec mono "%s" %s "%s" "%s" "%s" "%s"\n' "$exe" "$model" "$opts" "$wave" "$run/trigger" "$run/ttyS$n.log" > "$run/ttyS$n.sh"
-  chmod +x "$run/ttyS$n.sh"
-  setsid socat pty,link=/dev/ttyS$n,raw,echo=0 EXEC:"$run/ttyS$n.sh" </dev/null >/dev/null 2>&1 &
+  if [ "$spec" = none ]; then
+    cmd="sleep 100000"
+  else
+    model=${spec%%:*}; rest=${spec#*:}; opts=${rest%%:*}; wave=$(realpath "${rest#*:}")
+    printf '#!/bin/sh\nexec mono "%s" %s "%s" "%s" "%s" "%s"\n' "$exe" "$model" "$opts" "$wave" "$run/trigger" "$run/ttyS$n.log" > "$run/ttyS$n.sh"
+    chmod +x "$run/ttyS$n.sh"
+    cmd="$run/ttyS$n.sh"
+  fi
+  setsid socat pty,link=/dev/ttyS$n,raw,echo=0 EXEC:"$cmd" </dev/null >/dev/null 2>&1 &
   for _ in $(seq 50); do [ -e /dev/ttyS$n ] && break; sleep 0.1; done
   n=$((n + 1))
 done

@@ -2,6 +2,10 @@ Imports System.Globalization
 Imports System.Reflection
 Imports System.Threading
 Imports H88xxRS_Net
+Imports Xunit
+
+' 記録計スタンドインは /dev/ttyS8 から順に並ぶので、テストは一つずつ動かす
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' テストの下ごしらえ: 記録計スタンドインの起動、イベントの発生、メッセージボックスの応答
 Module Helpers
@@ -26,7 +30,7 @@ Module Helpers
     End Sub
 
     Public Function Run(ByVal exe As String, ByVal args As String, Optional ByVal env As String = Nothing) As Integer
-        Dim psi As New ProcessStartInfo(exe, args) With {.UseShellExecute = False}
+        Dim psi As New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .WorkingDirectory = Root}
         If env IsNot Nothing Then
             For Each kv As String In env.Split(";"c)
                 psi.EnvironmentVariables(kv.Split("="c)(0)) = kv.Substring(kv.IndexOf("="c) + 1)
@@ -38,8 +42,21 @@ Module Helpers
         End Using
     End Function
 
+    ' 子プロセスで筋書きを動かし、その "名前=値" の行を返す
+    Public Function RunChild(ByVal ParamArray args() As String) As Dictionary(Of String, String)
+        Dim outFile As String = IO.Path.GetTempFileName()
+        Dim exe As String = New Uri(Assembly.GetExecutingAssembly().CodeBase).LocalPath
+        Dim code As Integer = Run("mono", """" & exe & """ " & args(0) & " """ & outFile & """ " & String.Join(" ", args.Skip(1)),
+                                  "LANG=ja_JP.UTF-8;MONO_IOMAP=all;LD_PRELOAD=" & Root & "/stubs/bin/ptyshim.so")
+        Dim result As New Dictionary(Of String, String) From {{"exit", CStr(code)}}
+        For Each line As String In IO.File.ReadAllLines(outFile)
+            result(line.Substring(0, line.IndexOf("="c))) = line.Substring(line.IndexOf("="c) + 1)
+        Next
+        Return result
+    End Function
+
     Public Sub Raise(ByVal ctl As Control, ByVal name As String)
-        GetType(Control).GetMethod("On" & name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {EventArgs.Empty})
+        ctl.GetType().GetMethod("On" & name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {EventArgs.Empty})
     End Sub
 
     ' 次に開くメッセージボックスを閉じ、その本文を返す仕掛け (モーダルループの中でタイマーが回る)
