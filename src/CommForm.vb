@@ -341,7 +341,7 @@ RS232Err:
   Private Sub SerialPort4_DataReceived(ByVal sender As System.Object, _
    ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) _
    Handles SerialPort4.DataReceived
-    If SerialPort4.BytesToRead > 0 And (Rs_inp_Mod(3) = 3) Then
+    If SerialPort4.BytesToRead > 0 And (Rs_inp_Mod(3) = 0) Then
       RS_RedDT(3) = RS_RedDT(3) + SerialPort4.ReadExisting()
 
     End If

@@ -10,10 +10,11 @@ Module Child
 
     Sub Main(ByVal args() As String)
         Out = New IO.StreamWriter(args(1)) With {.AutoFlush = True}
-        AnswerMessageBoxes(Said)
+        AnswerDialogs(Said, If(args.Length > 3, args(3), ""))
         MyProject.Forms.CommForm.Show()
         Pump(0.3)
         Connect(CInt(args(2)))
+        If args(0) = "start" Then Start()
         Report("said", String.Join("|", Said))
         Report("commform", MyProject.Forms.CommForm.Visible)
         Report("form01", MyProject.Forms.Form01.Visible)
@@ -45,6 +46,20 @@ Module Child
         Next
         c.Command1.PerformClick()
         Pump(0.5)
+    End Sub
+
+    ' 設定画面: 5秒待ってから ".." でファイルを選び、三相３Ｍで測定開始
+    Private Sub Start()
+        Dim f As Form01 = MyProject.Forms.Form01
+        Pump(6)
+        Report("command4", f.Command4.Enabled)
+        Report("label4", f.Label4.Visible)
+        f.Command10.PerformClick()
+        Report("label7", f.Label7.Text)
+        Report("pasname", PasName)
+        f.Option2(4).PerformClick()
+        f.Command4.PerformClick()
+        Report("form02", MyProject.Forms.Form02.Visible)
     End Sub
 
     Public Sub Pump(ByVal seconds As Double)

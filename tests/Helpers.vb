@@ -59,14 +59,18 @@ Module Helpers
         ctl.GetType().GetMethod("On" & name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(ctl, New Object() {EventArgs.Empty})
     End Sub
 
-    ' 次に開くメッセージボックスを閉じ、その本文を返す仕掛け (モーダルループの中でタイマーが回る)
-    Public Function AnswerMessageBoxes(ByVal said As List(Of String)) As Windows.Forms.Timer
+    ' 開いたメッセージボックスを閉じてその本文を said に残し、ファイルダイアログには fileName を
+    ' 入れて保存を押す (モーダルループの中でタイマーが回る)
+    Public Function AnswerDialogs(ByVal said As List(Of String), Optional ByVal fileName As String = "") As Windows.Forms.Timer
         Dim t As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                    If f.GetType().Name = "MessageBoxForm" Then
                                        said.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)) & f.Text)
                                        f.Close()
+                                   ElseIf f.GetType().Name = "DialogForm" Then
+                                       f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                       CType(f.AcceptButton, Button).PerformClick()
                                    End If
                                Next
                            End Sub
