@@ -135,6 +135,8 @@ Friend Class Form02
         ElseIf Q(2) = 4 Then
             k0 = 1
         End If
+        ' 三相３Ｍは3相目を合成するので3波形、ほかはk0+1波形
+        If Q(2) = 4 Then k2 = 2 Else k2 = k0
 
         ReDim Sout(15)
         ReDim Koto(15)

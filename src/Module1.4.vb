@@ -344,9 +344,9 @@ LP7:
             ' Harmonic totals are the root of the sum of squares from order 2 to hr.
             For DAT0 = 0 To 2 : VTotal(DAT0) = Math.Sqrt(VTotal(DAT0))
                 For DAT1 = 0 To FidMax : ITotal(DAT1, DAT0) = Math.Sqrt(ITotal(DAT1, DAT0))
-                    iht(DAT1) = Math.Sqrt(iht(DAT1))
                 Next DAT1
             Next DAT0
+            For DAT1 = 0 To FidMax : iht(DAT1) = Math.Sqrt(iht(DAT1)) : Next DAT1
             vht = Math.Sqrt(CDbl(vht))
 
             ' Example: WT 2500 is shown as "2.500k".

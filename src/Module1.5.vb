@@ -464,9 +464,9 @@ Re30:
                 VTotal(LE) = Sqrt(VTotal(LE))
                 For j = 0 To FidMax
                     ITotal(j, LE) = Sqrt(ITotal(j, LE))
-                    iht(j) = Sqrt(iht(j))
                 Next
             Next
+            For j = 0 To FidMax : iht(j) = Sqrt(iht(j)) : Next
             vht = Sqrt(vht)
 
 

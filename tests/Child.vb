@@ -15,6 +15,7 @@ Module Child
         Pump(0.3)
         Connect(CInt(args(2)))
         If args(0) = "start" Then Start()
+        If args(0) = "measure" Then Measure(CShort(args(4)), CInt(args(5)))
         Report("said", String.Join("|", Said))
         Report("commform", MyProject.Forms.CommForm.Visible)
         Report("form01", MyProject.Forms.Form01.Visible)
@@ -61,6 +62,61 @@ Module Child
         f.Command4.PerformClick()
         Report("form02", MyProject.Forms.Form02.Visible)
     End Sub
+
+    ' 測定: 種類 q2、期間 minutes 分、保存・印刷・カード保存は1分ごと、波形ファイルあり。
+    ' Form02 の結線確認を待ってＯＫ、あとは Form03 の測定ループが End で終わるまで回る
+    Private Sub Measure(ByVal q2 As Short, ByVal minutes As Integer)
+        Dim f As Form01 = MyProject.Forms.Form01
+        Pump(6)
+        f.Option2(q2).PerformClick()
+        f.Check1.Checked = True
+        f.Option11(0).PerformClick()
+        f.NumericUpDown2.Value = 1
+        f.Option10(5).PerformClick()
+        Dim t0 As Date = Now
+        f.Text5(0).Text = Format(t0, "yyyy/MM/dd")
+        f.Text6(0).Text = Format(t0, "HH:mm")
+        f.Text5(1).Text = Format(t0.AddMinutes(minutes), "yyyy/MM/dd")
+        f.Text6(1).Text = Format(t0.AddMinutes(minutes), "HH:mm")
+        f.Command10.PerformClick()
+        f.Command4.PerformClick()
+        Dim f2 As Form02 = MyProject.Forms.Form02
+        Dim limit As Date = Now.AddSeconds(120)
+        Do Until f2.Label2.Text.Contains("結線") Or Now > limit
+            Pump(0.2)
+        Loop
+        Report("form02label2", f2.Label2.Text.Replace(vbCr, "|"))
+        Report("form02label4", f2.Label4.Text)
+        Report("picture", Drawn(f2.Picture1))
+        ' Form03 の表示を測定のたびに順に切り替えて、その結果を書き出す
+        Dim views As New Windows.Forms.Timer With {.Interval = 100}
+        Dim shown As Integer = -1, last As String = ""
+        AddHandler views.Tick, Sub()
+                                   Dim f3 As Form03 = MyProject.Forms.Form03
+                                   Dim now As String = f3.Label2.Text
+                                   If now <> "データ表示中" Or last = now Then last = now : Exit Sub
+                                   last = now
+                                   Report("label1", f3.Label1.Text)
+                                   If shown >= 0 Then Report("view" & shown, If(f3.Grid01.Visible, "grid" & f3.Grid01.RowCount & ":" & CStr(f3.Grid01(1, 0).Value), "picture" & Drawn(f3.Picture1)))
+                                   shown = (f3.Combo1.SelectedIndex + 1) Mod f3.Combo1.Items.Count
+                                   f3.Combo1.SelectedIndex = shown
+                               End Sub
+        views.Start()
+        f2.Command1(1).PerformClick()
+        Pump(3600)
+    End Sub
+
+    ' 描いた点 (白でも透明でもない画素) の数
+    Private Function Drawn(ByVal pic As PictureBox) As Integer
+        Dim b As Bitmap = pic.Image, n As Integer = 0
+        For x As Integer = 0 To b.Width - 1 Step 2
+            For y As Integer = 0 To b.Height - 1 Step 2
+                Dim c As Color = b.GetPixel(x, y)
+                If c.A > 0 And c.ToArgb() <> Color.White.ToArgb() Then n += 1
+            Next
+        Next
+        Return n
+    End Function
 
     Public Sub Pump(ByVal seconds As Double)
         Dim until As Date = Now.AddSeconds(seconds)

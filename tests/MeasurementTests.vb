@@ -1,0 +1,102 @@
+Imports System.Text.RegularExpressions
+Imports Xunit
+
+' 測定を始めから終わりまで (子プロセス; 測定ループは End でプログラムごと終わる)。
+' スタンドインの波形 stubs/wave.txt: 6600 V (PT 60)、電圧は5次4%・7次2%、電流 100 A は3次10%・5次20%
+Public Class MeasurementTests
+    Private Const VoltageThd As Double = 4.472, CurrentThd As Double = 22.36
+
+    Private Shared Function Measure(ByVal q2 As Integer) As Dictionary(Of String, String)
+        StartRecorders("8835:1,1,1,1,:stubs/wave.txt")
+        IO.Directory.CreateDirectory("/tmp/h88measure")
+        For Each old As String In IO.Directory.GetFiles("/tmp/h88measure") : IO.File.Delete(old) : Next
+        Return RunChild("measure", "1", "/tmp/h88measure/data", CStr(q2), "2")
+    End Function
+
+    ' 1記録: 日付(Single)、時分(Short)、256次の電圧(Single)、電流(Single) …
+    Private Shared Function Records(ByVal path As String, ByVal size As Integer) As List(Of Single())
+        Dim bytes() As Byte = IO.File.ReadAllBytes(path)
+        Assert.Equal(0, bytes.Length Mod size)
+        Dim list As New List(Of Single())
+        For r As Integer = 0 To bytes.Length \ size - 1
+            Dim o As Integer = r * size
+            Dim v(513) As Single
+            v(0) = BitConverter.ToSingle(bytes, o)
+            v(1) = BitConverter.ToInt16(bytes, o + 4)
+            For i As Integer = 0 To 511
+                v(i + 2) = BitConverter.ToSingle(bytes, o + 6 + 4 * i)
+            Next
+            list.Add(v)
+        Next
+        Return list
+    End Function
+
+    Private Shared Sub Near(ByVal expected As Double, ByVal actual As Double, ByVal tolerance As Double)
+        Assert.InRange(actual, expected - tolerance, expected + tolerance)
+    End Sub
+
+    ' 電圧 v(2..257) は1～256次、電流 v(258..513)
+    Private Shared Sub AssertWave(ByVal rec As Single(), ByVal volts As Double)
+        Near(volts, rec(2), volts * 0.005)
+        Near(100, rec(258), 0.5)
+        Near(VoltageThd, Math.Sqrt(rec(6) ^ 2 + rec(8) ^ 2) / rec(2) * 100, 0.1)
+        Near(CurrentThd, Math.Sqrt(rec(260) ^ 2 + rec(262) ^ 2) / rec(258) * 100, 0.2)
+        Near(0, rec(3) + rec(4) + rec(259), 0.5)
+    End Sub
+
+    Private Shared Function Numbers(ByVal text As String) As Double()
+        Return Regex.Matches(text, "-?[\d,]+\.\d+").Cast(Of Match).Select(Function(m) CDbl(m.Value.Replace(",", ""))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub MainLoopFromStartToEnd()
+        Dim r = Measure(2)
+        Assert.Equal("0", r("exit"))
+        ' Form02: 周波数と入力値 (実効値は高調波を含む)
+        Assert.Equal("基本波周波数 50.00Hz", r("form02label4"))
+        Dim inputs() As Double = Numbers(r("form02label2"))
+        Near(6608.2, inputs(0), 5) : Near(6608.2, inputs(1), 5)
+        Near(102.5, inputs(2), 0.5) : Near(102.5, inputs(3), 0.5)
+        Assert.True(CInt(r("picture")) > 50)
+        ' Form03: 基本波 6601.6 V、2要素の電力 2×6601.6×100×cos30° = 1.143 MW
+        Dim summary() As Double = Numbers(r("label1"))
+        Near(6601.6, summary(0), 5)
+        Near(100, summary(1), 0.5)
+        Near(1.1434, summary(2), 0.005)
+        Assert.Contains("MW", r("label1"))
+        Assert.Contains("V= 4.5%", r("label1"))
+        Assert.Contains("I= 22.4%", r("label1"))
+        ' 表示: 表 (2～5) はグリッド、ほかは Picture1 に描く
+        For v As Integer = 0 To 8
+            If v >= 1 And v <= 4 Then
+                Assert.StartsWith("grid", r("view" & v))
+            Else
+                Assert.True(CInt(r("view" & v).Replace("picture", "")) > 100, "view " & v)
+            End If
+        Next
+        ' 記録: 保存間隔(1分)ごとに1記録、波形ファイルも1記録ごと
+        Dim recs = Records("/tmp/h88measure/data.hn1", 6 + 1024 * 2 + 512 + 50)
+        Assert.InRange(recs.Count, 2, 4)
+        Assert.Equal(recs(0)(1) + 1, recs(1)(1))
+        AssertWave(recs(0), 6601.6)
+        Assert.Equal(recs.Count, IO.Directory.GetFiles("/tmp/h88measure", "*Wev.Sdat").Length)
+        ' オートプリントとカード保存 (1分ごと)
+        Dim log As String() = IO.File.ReadAllLines("/tmp/recorders/ttyS8.log")
+        Assert.InRange(log.Count(Function(l) l = ":PRIN"), 2, 4)
+        Assert.InRange(log.Count(Function(l) Regex.IsMatch(l, "^:FDISK:SAVE '\d+D\d+H\d+\.MEM',Bin,ALL$")), 2, 4)
+    End Sub
+
+    <Fact>
+    Public Sub MainLoop3MFromStartToEnd()
+        Dim r = Measure(4)
+        Assert.Equal("0", r("exit"))
+        ' 三相３Ｍ: 相電圧 6601.6/√3、相ごとのファイル
+        Near(3811.4, Numbers(r("label1"))(0), 5)
+        For Each name As String In {"data.hn1", "data_2.hn1", "data_3.hn1"}
+            Dim recs = Records("/tmp/h88measure/" & name, 6 + 1024 * 2 + 512 * 2)
+            Assert.InRange(recs.Count, 2, 4)
+            Assert.Equal(recs(0)(1) + 1, recs(1)(1))
+            If name = "data.hn1" Then AssertWave(recs(0), 3811.4)
+        Next
+    End Sub
+End Class
