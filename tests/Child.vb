@@ -60,8 +60,22 @@ Module Child
         Report("pasname", PasName)
         f.Option2(4).PerformClick()
         f.Command4.PerformClick()
-        Report("form02", MyProject.Forms.Form02.Visible)
+        Report("started", f.Visible & "/" & MyProject.Forms.Form02.Visible)
+        ' 結線確認のあとキャンセルで設定画面に戻る
+        WiringChecked().Command1(0).PerformClick()
+        Pump(1)
+        Report("cancel", f.Visible & "/" & MyProject.Forms.Form02.Visible)
     End Sub
+
+    ' Form02 が結線確認を出すまで待つ
+    Private Function WiringChecked() As Form02
+        Dim f2 As Form02 = MyProject.Forms.Form02
+        Dim limit As Date = Now.AddSeconds(120)
+        Do Until f2.Label2.Text.Contains("結線") Or Now > limit
+            Pump(0.2)
+        Loop
+        Return f2
+    End Function
 
     ' 測定: 種類 q2、期間 minutes 分、保存・印刷・カード保存は1分ごと、波形ファイルあり。
     ' Form02 の結線確認を待ってＯＫ、あとは Form03 の測定ループが End で終わるまで回る
@@ -80,28 +94,20 @@ Module Child
         f.Text6(1).Text = Format(t0.AddMinutes(minutes), "HH:mm")
         f.Command10.PerformClick()
         f.Command4.PerformClick()
-        Dim f2 As Form02 = MyProject.Forms.Form02
-        Dim limit As Date = Now.AddSeconds(120)
-        Do Until f2.Label2.Text.Contains("結線") Or Now > limit
-            Pump(0.2)
-        Loop
+        Dim f2 As Form02 = WiringChecked()
         Report("form02label2", f2.Label2.Text.Replace(vbCr, "|"))
         Report("form02label4", f2.Label4.Text)
         Report("picture", Drawn(f2.Picture1))
-        ' Form03 の表示を測定のたびに順に切り替えて、その結果を書き出す
-        Dim views As New Windows.Forms.Timer With {.Interval = 100}
-        Dim shown As Integer = -1, last As String = ""
-        AddHandler views.Tick, Sub()
-                                   Dim f3 As Form03 = MyProject.Forms.Form03
-                                   Dim now As String = f3.Label2.Text
-                                   If now <> "データ表示中" Or last = now Then last = now : Exit Sub
-                                   last = now
-                                   Report("label1", f3.Label1.Text)
-                                   If shown >= 0 Then Report("view" & shown, If(f3.Grid01.Visible, "grid" & f3.Grid01.RowCount & ":" & CStr(f3.Grid01(1, 0).Value), "picture" & Drawn(f3.Picture1)))
-                                   shown = (f3.Combo1.SelectedIndex + 1) Mod f3.Combo1.Items.Count
-                                   f3.Combo1.SelectedIndex = shown
-                               End Sub
-        views.Start()
+        ' Form03 の表示を測定のたびに順に切り替えて、前の回に描いたものを書き出す
+        Dim shown As Integer = -1
+        Dim f3 As Form03 = MyProject.Forms.Form03
+        AddHandler f3.Label2.TextChanged, Sub()
+                                              If f3.Label2.Text <> "データ表示中" Then Exit Sub
+                                              Report("label1", f3.Label1.Text)
+                                              If shown >= 0 Then Report("view" & shown, If(f3.Grid01.Visible, "grid" & f3.Grid01.RowCount & ":" & CStr(f3.Grid01(1, 0).Value), "picture" & Drawn(f3.Picture1)))
+                                              shown = (f3.Combo1.SelectedIndex + 1) Mod f3.Combo1.Items.Count
+                                              f3.Combo1.SelectedIndex = shown
+                                          End Sub
         f2.Command1(1).PerformClick()
         Pump(3600)
     End Sub

@@ -1,7 +1,7 @@
 Imports Xunit
 
 Public Class StartTests
-    ' 設定画面: 5秒後の終了・測定開始、".." のファイル名と拡張子、測定開始でファイルとForm02
+    ' 設定画面: 5秒後の測定開始、".." のファイル名と拡張子、測定開始でファイルとForm02、そのキャンセル
     <Fact>
     Public Sub FileAndMeasurementStart()
         StartRecorders("8835:1,1,1,1,:stubs/wave.txt")
@@ -12,13 +12,14 @@ Public Class StartTests
         Assert.Equal("True", r("label4"))
         Assert.Equal("/tmp/h88start/data.hn1", r("label7"))
         Assert.Equal("/tmp/h88start/", r("pasname"))
-        Assert.Equal("True", r("form02"))
-        Assert.Equal("False", r("form01"))
+        Assert.Equal("False/True", r("started"))
         Assert.True(IO.File.Exists("/tmp/h88start/data.hn1"))
         Assert.True(IO.File.Exists("/tmp/h88start/data_2.hn1"))
         Assert.True(IO.File.Exists("/tmp/h88start/data_3.hn1"))
-        ' 5秒後のタイマーは記録計を止め直す
+        ' Form02 のキャンセル: 記録計を単発トリガに戻して設定画面へ
+        Assert.Equal("True/False", r("cancel"))
         Dim log As String() = IO.File.ReadAllLines("/tmp/recorders/ttyS8.log")
-        Assert.Equal(2, log.Count(Function(l) l = ":ABORT"))
+        Assert.Contains(":TRIG:MODE SING;*OPC?", log)
+        Assert.Contains(":DISP:CHAN DISP;:FUNM MEM;:CONF:TDIV 2E-3;:CONF:SHOT 20", log)
     End Sub
 End Class
