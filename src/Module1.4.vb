@@ -34,7 +34,7 @@ Partial Module Module1
         ReDim IDdc(FidMax)
 
         GP = 0
-        If BiTyp(GC) = 0 Then
+        If BiTyp(GP) = 0 Then
             maxD = (S_Div * 80 / 100 * 2 - 50S)
             minD = (S_Div * 80 / 100 * 2 + 18.3 / T_Div * 80 - 50S)
             TgChan = 1 / T_Div * 1000 * 80
@@ -178,9 +178,9 @@ LP7:
                 av0(sSTHD) = fti(P - 1) - fti(1)
                 For dVhm = 0 To FidMax
                     e = dVhm * 3 + sSTHD + 3
-                    If BiTyp(GPIBCH(e \ 3 * 2)) = 3 Then
+                    If BiTyp(GPIBCH((e \ 3) * 2)) = 3 Then
                         VLSC = 640
-                    ElseIf BiTyp(GPIBCH(e \ 3 * 2)) <> 1 Then
+                    ElseIf BiTyp(GPIBCH((e \ 3) * 2)) <> 1 Then
                         VLSC = 160
                     Else
                         VLSC = 80
@@ -225,7 +225,7 @@ LP7:
                         Irms(sSTHD0, sSTHD) = Irms(sSTHD0, sSTHD) + Dat(sSTHD0 * 3 + sSTHD + 3, DAT0) ^ 2
                     Next
 
-                    Irms(sSTHD0, sSTHD) = Math.Sqrt(Irms(sSTHD0, sSTHD) / P) * Vl(2) / VLSC * CT(sSTHD0) / Ir(sSTHD0)
+                    Irms(sSTHD0, sSTHD) = Math.Sqrt(Irms(sSTHD0, sSTHD) / P) * Vl((sSTHD0 + 1) * 2) / VLSC * CT(sSTHD0) / Ir(sSTHD0)
                 Next
             Next
 

@@ -236,9 +236,9 @@ Re30:
                 av0(LA) = fti(P - 1) - fti(1)
                 For j = 0 To FidMax
                     e = j * 3 + LA + 3
-                    If BiTyp(GPIBCH(e \ 3 * 2)) = 3 Then
+                    If BiTyp(GPIBCH((e \ 3) * 2)) = 3 Then
                         vt12 = 640
-                    ElseIf Not BiTyp(GPIBCH(e \ 3 * 2)) = 1 Then
+                    ElseIf Not BiTyp(GPIBCH((e \ 3) * 2)) = 1 Then
                         vt12 = 160
                     Else
                         vt12 = 80
@@ -291,7 +291,7 @@ Re30:
                     For LE = 0 To P - 1
                         Irms(j, LC) = Irms(j, LC) + (Dat(j * 3 + LC + 3, LE) ^ 2)
                     Next LE
-                    Irms(j, LC) = Sqrt(Irms(j, LC) / P) * Vl(2) / vt12 * CT(j) / Ir(j)
+                    Irms(j, LC) = Sqrt(Irms(j, LC) / P) * Vl((j + 1) * 2) / vt12 * CT(j) / Ir(j)
 
                 Next j
             Next LC

@@ -1,8 +1,8 @@
 ' Stand-in for what Mono's System.IO.Ports.SerialPort does not do: under Mono,
 ' ReceivedBytesThreshold throws NotImplementedException and DataReceived is never raised. This
 ' subclass keeps the threshold itself and, on Mono only, raises DataReceived from a polling
-' thread whenever new bytes wait and at least the threshold of them. On the .NET Framework it is
-' a plain SerialPort.
+' thread whenever new bytes wait and at least the threshold of them, and lets that thread and the
+' program read without failing. On the .NET Framework it is a plain SerialPort.
 Imports System.ComponentModel
 Imports System.IO.Ports
 Imports System.Reflection
@@ -15,6 +15,7 @@ Namespace Stubs
 
         Private Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
         Private m_Threshold As Integer = 1
+        Private ReadOnly m_ReadLock As New Object
         Public Shadows Event DataReceived As SerialDataReceivedEventHandler
 
         Public Sub New(ByVal Container As IContainer)
@@ -39,6 +40,14 @@ Namespace Stubs
                 t.Start()
             End If
         End Sub
+
+        ' Under Mono a read whose bytes the other thread (the DataReceived handler) has just taken
+        ' fails with EAGAIN: reads go one at a time and take only what is there.
+        Public Shadows Function ReadExisting() As String
+            SyncLock m_ReadLock
+                Return If(BytesToRead > 0, MyBase.ReadExisting(), "")
+            End SyncLock
+        End Function
 
         Private Sub Poll()
             Dim args As SerialDataReceivedEventArgs = CType(Activator.CreateInstance(GetType(SerialDataReceivedEventArgs),

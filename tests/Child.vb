@@ -15,7 +15,7 @@ Module Child
         Pump(0.3)
         Connect(CInt(args(2)))
         If args(0) = "start" Then Start()
-        If args(0) = "measure" Then Measure(CShort(args(4)), CInt(args(5)))
+        If args(0) = "measure" Then Measure(CShort(args(4)), CInt(args(5)), CShort(args(6)))
         Report("said", String.Join("|", Said))
         Report("commform", MyProject.Forms.CommForm.Visible)
         Report("form01", MyProject.Forms.Form01.Visible)
@@ -65,23 +65,30 @@ Module Child
         WiringChecked().Command1(0).PerformClick()
         Pump(1)
         Report("cancel", f.Visible & "/" & MyProject.Forms.Form02.Visible)
+        ' もう一度測定開始 (前に開いたファイルを開き直す)
+        f.Command4.PerformClick()
+        Report("again", f.Visible & "/" & MyProject.Forms.Form02.Visible)
     End Sub
 
-    ' Form02 が結線確認を出すまで待つ
+    ' Form02 が結線確認を出すまで待ち、周波数と入力値を書き出す
     Private Function WiringChecked() As Form02
         Dim f2 As Form02 = MyProject.Forms.Form02
         Dim limit As Date = Now.AddSeconds(120)
         Do Until f2.Label2.Text.Contains("結線") Or Now > limit
             Pump(0.2)
         Loop
+        Report("form02label2", f2.Label2.Text.Replace(vbCr, "|"))
+        Report("form02label4", f2.Label4.Text)
         Return f2
     End Function
 
-    ' 測定: 種類 q2、期間 minutes 分、保存・印刷・カード保存は1分ごと、波形ファイルあり。
+    ' 測定: 種類 q2、期間 minutes 分、フィーダ feeders 本 (Form03 は最後のフィーダを表示)、
+    ' 保存・印刷・カード保存は1分ごと、波形ファイルあり。
     ' Form02 の結線確認を待ってＯＫ、あとは Form03 の測定ループが End で終わるまで回る
-    Private Sub Measure(ByVal q2 As Short, ByVal minutes As Integer)
+    Private Sub Measure(ByVal q2 As Short, ByVal minutes As Integer, ByVal feeders As Short)
         Dim f As Form01 = MyProject.Forms.Form01
         Pump(6)
+        f.Combo1.SelectedIndex = feeders - 1
         f.Option2(q2).PerformClick()
         f.Check1.Checked = True
         f.Option11(0).PerformClick()
@@ -95,20 +102,20 @@ Module Child
         f.Command10.PerformClick()
         f.Command4.PerformClick()
         Dim f2 As Form02 = WiringChecked()
-        Report("form02label2", f2.Label2.Text.Replace(vbCr, "|"))
-        Report("form02label4", f2.Label4.Text)
         Report("picture", Drawn(f2.Picture1))
         ' Form03 の表示を測定のたびに順に切り替えて、前の回に描いたものを書き出す
         Dim shown As Integer = -1
         Dim f3 As Form03 = MyProject.Forms.Form03
         AddHandler f3.Label2.TextChanged, Sub()
+                                              If f3.Label2.Text.StartsWith("基本周波数") Then Report("frequency", f3.Label2.Text)
                                               If f3.Label2.Text <> "データ表示中" Then Exit Sub
                                               Report("label1", f3.Label1.Text)
-                                              If shown >= 0 Then Report("view" & shown, If(f3.Grid01.Visible, "grid" & f3.Grid01.RowCount & ":" & CStr(f3.Grid01(1, 0).Value), "picture" & Drawn(f3.Picture1)))
+                                              If shown >= 0 Then Report("view" & shown, If(f3.Grid01.Visible, "grid" & f3.Grid01.RowCount & ":" & CStr(f3.Grid01(1, 0).Value) & ":" & CStr(f3.Grid01(1, f3.Grid01.RowCount - 1).Value), "picture" & Drawn(f3.Picture1)))
                                               shown = (f3.Combo1.SelectedIndex + 1) Mod f3.Combo1.Items.Count
                                               f3.Combo1.SelectedIndex = shown
                                           End Sub
         f2.Command1(1).PerformClick()
+        f3.Combo2.SelectedIndex = feeders - 1
         Pump(3600)
     End Sub
 

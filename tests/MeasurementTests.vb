@@ -5,12 +5,14 @@ Imports Xunit
 ' スタンドインの波形 stubs/wave.txt: 6600 V (PT 60)、電圧は5次4%・7次2%、電流 100 A は3次10%・5次20%
 Public Class MeasurementTests
     Private Const VoltageThd As Double = 4.472, CurrentThd As Double = 22.36
+    Private Const R8835 As String = "8835:1,1,1,1,:stubs/wave.txt"
 
-    Private Shared Function Measure(ByVal q2 As Integer) As Dictionary(Of String, String)
-        StartRecorders("8835:1,1,1,1,:stubs/wave.txt")
+    ' 記録計 recorders で種類 q2、フィーダ feeders 本の2分間の測定
+    Private Shared Function Measure(ByVal q2 As Integer, ByVal feeders As Integer, ParamArray recorders() As String) As Dictionary(Of String, String)
+        StartRecorders(recorders)
         IO.Directory.CreateDirectory("/tmp/h88measure")
         For Each old As String In IO.Directory.GetFiles("/tmp/h88measure") : IO.File.Delete(old) : Next
-        Return RunChild("measure", "1", "/tmp/h88measure/data", CStr(q2), "2")
+        Return RunChild("measure", CStr(recorders.Length), "/tmp/h88measure/data", CStr(q2), "2", CStr(feeders))
     End Function
 
     ' 1記録: 日付(Single)、時分(Short)、256次の電圧(Single)、電流(Single) …
@@ -44,20 +46,26 @@ Public Class MeasurementTests
         Near(0, rec(3) + rec(4) + rec(259), 0.5)
     End Sub
 
+    ' Form02: 周波数と入力値 (実効値は高調波を含む)
+    Private Shared Sub AssertInputs(ByVal r As Dictionary(Of String, String))
+        Assert.Equal("基本波周波数 50.00Hz", r("form02label4"))
+        Dim inputs() As Double = Numbers(r("form02label2"))
+        Near(6608.2, inputs(0), 5) : Near(6608.2, inputs(1), 5)
+        Near(102.5, inputs(2), 0.5) : Near(102.5, inputs(3), 0.5)
+    End Sub
+
     Private Shared Function Numbers(ByVal text As String) As Double()
         Return Regex.Matches(text, "-?[\d,]+\.\d+").Cast(Of Match).Select(Function(m) CDbl(m.Value.Replace(",", ""))).ToArray()
     End Function
 
     <Fact>
     Public Sub MainLoopFromStartToEnd()
-        Dim r = Measure(2)
+        Dim r = Measure(2, 1, R8835)
         Assert.Equal("0", r("exit"))
-        ' Form02: 周波数と入力値 (実効値は高調波を含む)
-        Assert.Equal("基本波周波数 50.00Hz", r("form02label4"))
-        Dim inputs() As Double = Numbers(r("form02label2"))
-        Near(6608.2, inputs(0), 5) : Near(6608.2, inputs(1), 5)
-        Near(102.5, inputs(2), 0.5) : Near(102.5, inputs(3), 0.5)
+        AssertInputs(r)
         Assert.True(CInt(r("picture")) > 50)
+        ' Form03: 8835 は1区分100点 (測定ループの周波数)
+        Assert.Equal("基本周波数 50.00Hz", r("frequency"))
         ' Form03: 基本波 6601.6 V、2要素の電力 2×6601.6×100×cos30° = 1.143 MW
         Dim summary() As Double = Numbers(r("label1"))
         Near(6601.6, summary(0), 5)
@@ -88,7 +96,7 @@ Public Class MeasurementTests
 
     <Fact>
     Public Sub MainLoop3MFromStartToEnd()
-        Dim r = Measure(4)
+        Dim r = Measure(4, 1, R8835)
         Assert.Equal("0", r("exit"))
         ' 三相３Ｍ: 相電圧 6601.6/√3、相ごとのファイル
         Near(3811.4, Numbers(r("label1"))(0), 5)
@@ -98,5 +106,25 @@ Public Class MeasurementTests
             Assert.Equal(recs(0)(1) + 1, recs(1)(1))
             If name = "data.hn1" Then AssertWave(recs(0), 3811.4)
         Next
+    End Sub
+
+    ' 8880 ひとつ (14ビット): 立上りゼロクロスでトリガして結線確認まで
+    <Fact>
+    Public Sub WiringCheckOnA8880()
+        StartRecorders("8880:1,1,1,1,:stubs/wave.txt")
+        IO.Directory.CreateDirectory("/tmp/h88measure")
+        AssertInputs(RunChild("start", "1", "/tmp/h88measure/data"))
+    End Sub
+
+    ' 8808 と 8880 (1区分 160 と 640 カウント) に2フィーダ: F-2 は 8880 の CH1/CH2、
+    ' 155.6 V をクランプ 2 A レンジ (0.1) で 1100 A、実効値は高調波を含んで 1101.3 A
+    <Fact>
+    Public Sub TwoModelsTwoFeeders()
+        Dim r = Measure(2, 2, "8808:1,1,1,1,:stubs/wave.txt", "8880:1,1,1,1,:stubs/wave.txt")
+        Assert.Equal("0", r("exit"))
+        Dim summary() As Double = Numbers(r("label1"))
+        Near(6601.6, summary(0), 5)
+        Near(1100.2, summary(1), 5)
+        Near(1101.3, Numbers(r("view3")).Last(), 5)
     End Sub
 End Class

@@ -2,6 +2,7 @@ Imports Xunit
 
 Public Class StartTests
     ' 設定画面: 5秒後の測定開始、".." のファイル名と拡張子、測定開始でファイルとForm02、そのキャンセル
+    ' と2度目の測定開始
     <Fact>
     Public Sub FileAndMeasurementStart()
         StartRecorders("8835:1,1,1,1,:stubs/wave.txt")
@@ -18,6 +19,7 @@ Public Class StartTests
         Assert.True(IO.File.Exists("/tmp/h88start/data_3.hn1"))
         ' Form02 のキャンセル: 記録計を単発トリガに戻して設定画面へ
         Assert.Equal("True/False", r("cancel"))
+        Assert.Equal("False/True", r("again"))
         Dim log As String() = IO.File.ReadAllLines("/tmp/recorders/ttyS8.log")
         Assert.Contains(":TRIG:MODE SING;*OPC?", log)
         Assert.Contains(":DISP:CHAN DISP;:FUNM MEM;:CONF:TDIV 2E-3;:CONF:SHOT 20", log)

@@ -160,7 +160,7 @@ Module Recorder
         Return RangeOf(ch)
     End Function
 
-    ' 1記録を取る: トリガ点 (チャンネルの立上りゼロクロス、外部トリガ、またはすぐ) が
+    ' 1記録を取る: トリガ点 (チャンネルの波形の立上りゼロクロス、外部トリガ、またはすぐ) が
     ' プリトリガの位置に来るように、記録が終わるまで待つ
     Private Sub Capture()
         Dim armed As Double = Now()
@@ -168,6 +168,11 @@ Module Recorder
         If TrigCh > 0 AndAlso Wave.ContainsKey(TrigCh) Then
             Dim phase As Double = Wave(TrigCh)(0)(2) / (2 * Math.PI)
             t = (Math.Ceiling(armed * Freq + phase + 0.001) - phase) / Freq
+            ' レベルトリガは波形そのものが 0 を上に横切る点: 基本波のゼロクロスから符号が変わるまで動かす
+            Dim stp As Double = 0.0001 / Freq
+            Do While Volts(TrigCh, t) > 0 : t -= stp : Loop
+            Do While Volts(TrigCh, t) <= 0 : t += stp : Loop
+            If t < armed Then t += 1 / Freq
             If TrigFile IsNot Nothing Then File.WriteAllText(TrigFile, t.ToString("R", Inv))
         ElseIf ExtTrig AndAlso TrigFile IsNot Nothing Then
             RecordTime = Nothing
