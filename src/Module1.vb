@@ -59,7 +59,7 @@ Partial Module Module1
     Public SetF As String, fom As String
     Public VTotal(2) As Single, ITotal(9, 2) As Single
 
-    Public KikiTip(3) As Short, BiTyp(3) As Short
+    Public KikiTip(3) As Short, BiTyp(4) As Short   '(4) は記録計4台のとき GC = GpSc + 1 で読む空き
     Public VLMax(3, 15) As Short, VLMin(3, 15) As Single
     Public KikiOPT(3, 15)
     Public F03_Col As Short, F03_Ds As Short

@@ -11,7 +11,7 @@ Module Rs232cCont
     ''' The index is the port number 0-3. RS_RedDT holds each port's received text until RS_red or
     ''' RS_T_Red takes a CRLF-terminated line out of it.
     ''' </summary>
-    Public RSAdrs(3) As Integer, RS_RedDT(3) As String   '11/07
+    Public RSAdrs(4) As Integer, RS_RedDT(3) As String   '11/07  (4) は GC = GpSc + 1 の空き
     Public MemCard(3) As Single '11/07
     ''' <summary>
     ''' 1 means block mode (threshold 1000), where RS_T_Red reads the port directly. 0 means line

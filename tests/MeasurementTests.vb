@@ -127,4 +127,16 @@ Public Class MeasurementTests
         Near(1100.2, summary(1), 5)
         Near(1101.3, Numbers(r("view3")).Last(), 5)
     End Sub
+
+    ' 記録計4台に7フィーダ: star と EndDat が GC = GpSc + 1 (= 4) を読んでも終わりまで測る。
+    ' 1記録 6 + 1024 + 7×1536 + 50 バイト、F-6 は 8842 の CH1/CH2 (1区分80カウント) で 1100 A
+    <Fact>
+    Public Sub FourRecordersSevenFeeders()
+        Dim r = Measure(2, 7, R8835, "8808:1,1,1,1,:stubs/wave.txt", "8880:1,1,1,1,:stubs/wave.txt", "8842:1,1,1,1,:stubs/wave.txt")
+        Assert.Equal("0", r("exit"))
+        Near(100, Numbers(r("label1"))(1), 0.5)
+        Const size As Integer = 6 + 1024 + 7 * 1536 + 50
+        Assert.InRange(Records("/tmp/h88measure/data.hn7", size).Count, 2, 4)
+        Near(1100, BitConverter.ToSingle(IO.File.ReadAllBytes("/tmp/h88measure/data.hn7"), 6 + 1024 + 5 * 1536), 5)
+    End Sub
 End Class
