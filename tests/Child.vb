@@ -94,6 +94,8 @@ Module Child
         f.Option11(0).PerformClick()
         f.NumericUpDown2.Value = 1
         f.Option10(5).PerformClick()
+        ' 分の初めに始める: 最初の保存が次の分にずれると、追いつく2記録が同じ分の波形ファイル1つになる
+        Do While Now.Second > 15 : Pump(0.5) : Loop
         Dim t0 As Date = Now
         f.Text5(0).Text = Format(t0, "yyyy/MM/dd")
         f.Text6(0).Text = Format(t0, "HH:mm")
