@@ -23,6 +23,7 @@ Friend Class CommForm
     S_Div = 20
     GpSc = 3
     GC = 0
+    MaxCh = 0
 
     '使用測定器の検索
     ''接続されている機器のコントローラ検索
@@ -292,7 +293,7 @@ RS232Err:
   End Sub
 
   Private Sub Text3_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text3.TextChanged
-    Timer1.Interval = Val(Text3.Text)
+    If Val(Text3.Text) > 0 Then Timer1.Interval = Val(Text3.Text)
   End Sub
 
   Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
@@ -312,6 +313,7 @@ RS232Err:
   End Sub
 
   Private Sub cmbPortName1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPortName1.SelectedIndexChanged
+    SerialPort1.Close()
     SerialPort1.PortName = cmbPortName1.SelectedItem.ToString()
     ' The next unit's box is enabled only if there are more ports than units already in use.
     If MaxPot > 1 Then
@@ -321,6 +323,7 @@ RS232Err:
 
   End Sub
   Private Sub cmbPortName2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPortName2.SelectedIndexChanged
+    SerialPort2.Close()
     SerialPort2.PortName = cmbPortName2.SelectedItem.ToString()
     If MaxPot > 2 Then
       Check1(2).Enabled = True
@@ -328,6 +331,7 @@ RS232Err:
 
   End Sub
   Private Sub cmbPortName3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPortName3.SelectedIndexChanged
+    SerialPort3.Close()
     SerialPort3.PortName = cmbPortName3.SelectedItem.ToString()
     If MaxPot > 3 Then
       Check1(3).Enabled = True
@@ -335,6 +339,7 @@ RS232Err:
 
   End Sub
   Private Sub cmbPortName4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPortName4.SelectedIndexChanged
+    SerialPort4.Close()
     SerialPort4.PortName = cmbPortName4.SelectedItem.ToString()
 
   End Sub

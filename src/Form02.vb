@@ -15,6 +15,7 @@ Friend Class Form02
         ' QBColor accepts indexes 0 to 15 only.
         Dim myBrush As New SolidBrush(ColorTranslator.FromOle(QBColor(Col)))
         g.DrawString(pr, Me.Font, myBrush, X / 15, Y / 15)
+        myBrush.Dispose() : g.Dispose()
     End Sub
 
 
@@ -176,7 +177,7 @@ Friend Class Form02
                 stsL = RS_wrt(GPIBCH(ChNo), ":DISP:DRAW CH" & CH(ChNo) & Sdr)
                 stsL = RS_wrt(GPIBCH(ChNo), ":DISP:GRAPH CH" & CH(ChNo) & "," & CH(ChNo) \ 3 + 1)
                 stsL = RS_wrt(GPIBCH(ChNo), ":TRIG:KIND CH" & CH(ChNo) & ",OFF;*OPC?")
-
+                Wv = DateAndTime.Timer
                 Do
                     stemp = RS_T_Red(GPIBCH(ChNo))
                 Loop Until stemp = "1" Or Math.Abs(DateAndTime.Timer - Wv) > 5
@@ -325,8 +326,10 @@ Friend Class Form02
             wt1 = x_clos(xt1, CH(0), GP, xhaba / 100)
             wt2 = x_clos(xt2, CH(0), GP, xhaba / 100)
 
-            ' A -1 from x_clos makes the whole start/stop capture repeat.
+            ' A -1 from x_clos makes the whole start/stop capture repeat, until ＯＫ or キャンセル
+            ' clears DbCx.
             If wt1 = -1 Or wt2 = -1 Then
+                If DbCx = False Then Exit Sub
                 Continue Do
             End If
 
@@ -704,6 +707,7 @@ Friend Class Form02
         y2 = y2 / 15
 
         g.DrawLine(p, x1, y1, x2, y2)
+        p.Dispose() : g.Dispose()
 
     End Sub
 

@@ -37,6 +37,7 @@ Partial Module Module1
 
 
         ' A fresh bitmap sized to the box clears whatever the previous view drew.
+        If Form03.Picture1.Image IsNot Nothing Then Form03.Picture1.Image.Dispose()
         Form03.Picture1.Image = New System.Drawing.Bitmap(Form03.Picture1.Width, Form03.Picture1.Height)
 
         ' Views 2-5 are tables, and every other value draws on Picture1.

@@ -357,7 +357,7 @@ Partial Module Module1
             If BiTyp(i) = 3 Then
                 ' Type 3 instruments take the name without quotes or extension and no channel
                 ' argument.
-                fnam = ":FDISK:SAVE " & Chr(34) & Mid(tim, 2, 8) & Chr(34) & ",Bin"
+                fnam = ":FDISK:SAVE " & Chr(34) & Mid(tim, 2, InStr(tim, ".") - 2) & Chr(34) & ",Bin"
                 ' stsL is overwritten for each instrument, so only the last status remains.
                 stsL = RS_wrt(i, fnam)
             Else

@@ -98,7 +98,7 @@ LP7:
                     stsL = RS_wrt(RSAdrs(0), ":PRIN")
                     Wait(10000)
                     If GpSc = 1 Then
-                        stsL = (stsL = RS_wrt(RSAdrs(1), ":PRIN"))
+                        stsL = RS_wrt(RSAdrs(1), ":PRIN")
                         Wait(10000)
                     End If
                     PrtDat = DateAdd(DateInterval.Minute, sm, PrtDat)
@@ -238,9 +238,9 @@ LP7:
                 Next DAT1
 
                 For DAT0 = 0 To k0
-                    ' CShort(True) is -1, so 3 is added to the angle when aV is negative. The
+                    ' CShort(True) is -1, so pi is added to the angle when aV is negative. The
                     ' 1E-20 keeps the division finite when aV is zero.
-                    If dVh = 1 Then V1r(DAT0) = Math.Atan(bV(DAT0, dVh) / (aV(DAT0, dVh) + 1E-20#)) - CShort(aV(DAT0, dVh) < 0S) * 3S
+                    If dVh = 1 Then V1r(DAT0) = Math.Atan(bV(DAT0, dVh) / (aV(DAT0, dVh) + 1E-20#)) - CShort(aV(DAT0, dVh) < 0S) * pi
                     VDt(dVh, DAT0) = CSng(Math.Sqrt(aV(DAT0, dVh) ^ 2 + bV(DAT0, dVh) ^ 2))
                     For DATA5 = 0 To FidMax
                         IDt(DATA5, dVh, DAT0) = CSng(Math.Sqrt(aI(DATA5, DAT0, dVh) ^ 2 + bI(DATA5, DAT0, dVh) ^ 2))
@@ -281,7 +281,7 @@ LP7:
                     For DATA5 = 0 To FidMax : IDt(DATA5, dVh, 2) = CSng(Math.Sqrt(aI(DATA5, 2, dVh) ^ 2 + bI(DATA5, 2, dVh) ^ 2))
                         IDdc(DATA5) = IDdc(DATA5) + IDt(DATA5, dVh, 2)
                     Next DATA5
-                    If dVh = 1 Then V1r(2) = Math.Atan(bV(2, dVh) / (aV(2, dVh) + 1E-20#)) - CShort(aV(2, dVh) < 0S) * 3S
+                    If dVh = 1 Then V1r(2) = Math.Atan(bV(2, dVh) / (aV(2, dVh) + 1E-20#)) - CShort(aV(2, dVh) < 0S) * pi
                     arc_w0 = V1r(2) * dVh : arc_wi = Math.Cos(arc_w0) : arc_v = Math.Sin(arc_w0)
                     va = va + arc_wi * aV(2, dVh) + arc_v * bV(2, dVh) : arc_vw = arc_vw + arc_wi * bV(2, dVh) - arc_v * aV(2, dVh)
                 End If
@@ -290,14 +290,14 @@ LP7:
                 vt(dVh) = vsum / (k2 + 1S)
                 ' Adds ±180 when the real part is negative, so the angle covers the full circle.
                 If va >= 0 Then ang = 0 Else If arc_vw > 0 Then ang = 180 Else ang = -180
-                rt0(dVh) = (Math.Atan(arc_vw / (va + 1E-20#)) * 180 / 3.14 + ang) : wt0(dVh) = va
+                rt0(dVh) = (Math.Atan(arc_vw / (va + 1E-20#)) * 180 / pi + ang) : wt0(dVh) = va
                 va0(dVh) = arc_vw
                 For DATA5 = 0 To FidMax
                     IT(DATA5, dVh) = IDdc(DATA5) / (k2 + 1S)
                     If WTa(DATA5) >= 0 Then ang = 0 Else If WTb(DATA5) > 0 Then ang = 180 Else ang = -180
-                    Rt(DATA5, dVh) = (Math.Atan(WTb(DATA5) / (WTa(DATA5) + 1E-20#)) * 180 / 3.14 + ang)
+                    Rt(DATA5, dVh) = (Math.Atan(WTb(DATA5) / (WTa(DATA5) + 1E-20#)) * 180 / pi + ang)
                     If VAa(DATA5) >= 0 Then ang = 0 Else If VAb(DATA5) > 0 Then ang = 180 Else ang = -180
-                    rt1(DATA5, dVh) = (Math.Atan(VAb(DATA5) / (VAa(DATA5) + 1E-20#)) * 180 / 3.14 + ang)
+                    rt1(DATA5, dVh) = (Math.Atan(VAb(DATA5) / (VAa(DATA5) + 1E-20#)) * 180 / pi + ang)
                     WT(DATA5, dVh) = WTa(DATA5)
                     vrt(DATA5, dVh) = WTb(DATA5)
                     wt1(DATA5, dVh) = VAa(DATA5)
@@ -306,7 +306,7 @@ LP7:
             Next dVh
 
             vht = 0 : Wht = 0 : Qht = 0 : vhm = 1 : Hvhm = 0.1
-            For DATA5 = 0 To FidMax : iht(DATA5) = 2 : Ihm(DATA5) = 2 : Whm(DATA5) = 1 / 2 : Next DATA5
+            For DATA5 = 0 To FidMax : iht(DATA5) = 0 : Ihm(DATA5) = 2 : Whm(DATA5) = 1 / 2 : Next DATA5
 
             For DAT0 = 0 To 2 : VTotal(DAT0) = 0
                 For DAT1 = 0 To FidMax : ITotal(DAT1, DAT0) = 0 : Next DAT1
@@ -326,7 +326,7 @@ LP7:
                 If dVh > 49 And Hvhm < vh(dVh) Then Hvhm = vh(dVh)
             Next dVh
 
-            For DATA5 = 0 To FidMax
+            For DATA5 = 0 To FidMax : Wht = 0 : Qht = 0
                 For dVh = 2 To hr
                     ' If the fundamental current is zero, this channel's harmonic ratios keep
                     ' their previous values.
@@ -337,7 +337,7 @@ LP7:
                     Wh(DATA5, dVh) = WT(DATA5, dVh) / WT(DATA5, 1) * 100
                     Wht = Wht + WT(DATA5, dVh) : Qht = Qht + vrt(DATA5, dVh)
                     If Wht >= 0 Then ang = 0 Else If Qht > 0 Then ang = 180 Else ang = -180
-                    rht(DATA5) = (Math.Atan(Qht / (Wht + 1E-20#)) * 180 / 3.14 + ang)
+                    rht(DATA5) = (Math.Atan(Qht / (Wht + 1E-20#)) * 180 / pi + ang)
                 Next dVh
             Next DATA5
 

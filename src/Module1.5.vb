@@ -123,7 +123,7 @@ Re30:
                         stsL = RS_wrt(RSAdrs(0), ":PRIN")
                         Call Wait(10000)
                         If GpSc = 1 Then
-                            stsL = stsL = RS_wrt(RSAdrs(1), ":PRIN")
+                            stsL = RS_wrt(RSAdrs(1), ":PRIN")
                             Call Wait(10000)
                         End If
                         PrtDat = DateAdd(DateInterval.Minute, sm, PrtDat)
@@ -304,10 +304,10 @@ Re30:
 
                 For LA = 0 To k2
 
-                    ' In VB, True is -1, so a negative AV adds 3 rad to the angle. The 1e-20 term
+                    ' In VB, True is -1, so a negative AV adds pi to the angle. The 1e-20 term
                     ' keeps Atan from dividing by zero.
                     If LE = 1 Then V1r(LA) = Atan(bV(LA, LE) / (AV(LA, LE) + 0.00000000000000000001)) _
-                   - ((AV(LA, LE) < 0) * 3) 'この時の位相を求める
+                   - ((AV(LA, LE) < 0) * pi) 'この時の位相を求める
                     VDt(LE, LA) = System.Math.Sqrt(AV(LA, LE) ^ 2 + bV(LA, LE) ^ 2)
 
                     For j = 0 To FidMax
@@ -371,7 +371,7 @@ Re30:
                     c = -180
                 End If
 
-                rt0(LE) = CShort(Atan(iv / (rv + 0.00000000000000000001)) * 180 / 3.14 + c)
+                rt0(LE) = CShort(Atan(iv / (rv + 0.00000000000000000001)) * 180 / pi + c)
 
                 wt0(LE) = rv
                 va0(LE) = iv
@@ -388,7 +388,7 @@ Re30:
                         c = -180
                     End If
 
-                    Rt(j, LE) = Atan(ReSumT(j) / (SumW(j) + 0.00000000000000000001)) * 180 / 3.14 + c
+                    Rt(j, LE) = Atan(ReSumT(j) / (SumW(j) + 0.00000000000000000001)) * 180 / pi + c
 
                     If TotW(j) >= 0 Then
                         c = 0
@@ -398,7 +398,7 @@ Re30:
                         c = -180
                     End If
 
-                    rt1(j, LE) = CShort(Atan(ReTotW(j) / (TotW(j) + 0.00000000000000000001)) * 180 / 3.14 + c)
+                    rt1(j, LE) = CShort(Atan(ReTotW(j) / (TotW(j) + 0.00000000000000000001)) * 180 / pi + c)
 
                     WT(j, LE) = SumW(j)
                     vrt(j, LE) = ReSumT(j)
@@ -410,7 +410,7 @@ Re30:
             vht = 0 : rvh = 0 : ivh = 0
             ' These starting values act as floors for the displayed maxima.
             vhm = 1 : Hvhm = 0.1
-            For j = 0 To FidMax : iht(j) = 2 : Ihm(j) = 2 : Whm(j) = 0.5 : Next
+            For j = 0 To FidMax : iht(j) = 0 : Ihm(j) = 2 : Whm(j) = 0.5 : Next
             For LE = 0 To 2
                 VTotal(LE) = 0
                 For j = 0 To FidMax : ITotal(j, LE) = 0 : Next
@@ -434,7 +434,7 @@ Re30:
                 If LC > 49 And Hvhm < vh(LC) Then Hvhm = vh(LC)
             Next LC
 
-            For j = 0 To FidMax
+            For j = 0 To FidMax : rvh = 0 : ivh = 0
                 For LC = 2 To hr
                     ' Stops at a zero fundamental to avoid dividing by it. Ih and Ihm keep their
                     ' previous values.
@@ -456,7 +456,7 @@ Re30:
                         c = -180
                     End If
 
-                    rht(j) = Atan(ivh / (rvh + 0.00000000000000000001)) * 180 / 3.14 + c
+                    rht(j) = Atan(ivh / (rvh + 0.00000000000000000001)) * 180 / pi + c
                 Next LC
             Next j
 

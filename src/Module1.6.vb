@@ -227,7 +227,7 @@ Partial Module Module1
                 Next
                 Wait(200)
             End If
-        Loop Until Val(RcvData) >= TXsp
+        Loop Until (RSdt(0) + RSdt(1) + RSdt(2) + RSdt(3)) / (GpSc + 1) >= TXsp
     End Sub
 
     Public Sub vectol(ByRef abec() As Single, ByRef bbec() As Single, ByRef becr As Single, _
@@ -244,8 +244,8 @@ Partial Module Module1
         ibL = CShort(vbL / 2)
         For i = 0 To k0 * 2 + 1
             ' 10^-20 prevents division by zero; True is -1 in VB, so a negative real part
-            ' subtracts 3 rad to move the angle into the left half-plane.
-            vea(i) = Math.Atan(bbec(i) / (abec(i) + 10 ^ -20)) + ((abec(i) < 0) * 3)
+            ' subtracts pi to move the angle into the left half-plane.
+            vea(i) = Math.Atan(bbec(i) / (abec(i) + 10 ^ -20)) + ((abec(i) < 0) * pi)
         Next
         If Q(2) <> 2 And Q(2) <> 4 Then     '2,4直列接続
             y0 = y0_PB

@@ -108,7 +108,7 @@ TRID:
                 d1(z1) = ((Rs232cCont.Bdt(z1 * 2 + 3) And 7) - (Rs232cCont.Bdt(z1 * 2 + 3) And 8)) * 256 + Rs232cCont.Bdt(z1 * 2 + 4)
             Next z1
             Dd(5) = d1(0) + d1(1) + d1(2) + d1(3) + d1(4) + d1(5) + d1(6) + d1(7) + d1(8) + d1(9) + d1(10)
-            For z1 = 6 To 95
+            For z1 = 6 To 94
                 Dd(z1) = Dd(z1 - 1) - d1(z1 - 6) + d1(z1 + 5)
                 If Dd(z1) >= 0 Then
                     F22 = z1
@@ -164,9 +164,8 @@ TRID:
 	Sub RngUp(ByRef V As Short, ByRef Vl() As Single, ByRef CH() As Short, ByRef k0 As Short, ByRef ymg() As Single, ByRef GP As Object)
 		Form03.Label2.Text = "測定レンジ調整中"
 		System.Windows.Forms.Application.DoEvents()
-		' Str puts a leading space before positive numbers, so position 2 is the first character
-		' of the number.
-		If Mid(Str(Vl(V)), 2, 1) = "2" Then Vl(V) = Vl(V) * 2.5 Else Vl(V) = Vl(V) * 2
+		' Steps up in a 1-2-5 sequence: 2 to 5 (also 0.2, whose Str is " .2"), 5 to 10, 1 to 2.
+		If InStr(Str(Vl(V)), "2") > 0 Then Vl(V) = Vl(V) * 2.5 Else Vl(V) = Vl(V) * 2
 		Call RangeSet(CH(V), Vl(V), GP, ymg(V))
 		If k0 = 0 Then Exit Sub
 		Call Rs232cCont.Wait(500)
@@ -278,7 +277,7 @@ retu:
                             Call RangeSet(CH(Frt), Vl(Frt), GPIBCH(Frt), ymg(Frt))
                         Next Frt
                         stsL = Rs232cCont.RS_wrt((Rs232cCont.RSAdrs(GPIBCH(x))), ":CONF:TDIV " & CStr(Rs232cCont.T_Div) & "E-3;:CONF:SHOT " & CStr(Rs232cCont.S_Div) & ";:CONF:FORM " & fom & ";:DISP:XMAG X1_2;*OPC?")
-
+                        S1 = VB.Timer
                         er = 0
                         Do
                             Re = Rs232cCont.RS_T_Red((GP))

@@ -146,13 +146,14 @@ label100:
             stsL = RS_wrt(RSAdrs(GP), ":UNIT:RANG? CH" & CStr(G))
             RcvData = ""
             Timer = Microsoft.VisualBasic.DateAndTime.Timer() * 1!
-            ' The wait is at most 2 seconds; if no reply comes, Range is 0.
+            ' The wait is at most 2 seconds; if no reply comes, Range is 0 and the loop ends.
             Do
                 RcvData = RS_T_Red(GP)
             Loop While RcvData = "" And Math.Abs(Microsoft.VisualBasic.DateAndTime.Timer() * 1! - Timer) <= 2
 
             '読み取ったデータを値にする
             Range = Val(Mid(RcvData, 5))
+            If RcvData = "" Then Exit Do
 
 
             stsL = RS_wrt(RSAdrs(GP), ":DISP:YMAG? CH" & CStr(G))

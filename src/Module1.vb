@@ -177,7 +177,7 @@ Et1:
             wa = wa + bx(i2) * Math.Sin(pi * (i2 - ST2) / (n))
             wb = wb + bx(i2) * Math.Cos(pi * (i2 - ST2) / (n))
         Next
-        amax = Math.Sqrt(((wa ^ 2 - wb ^ 2) / (1)))
+        amax = Math.Sqrt(((wa ^ 2 + wb ^ 2) / (1)))
         '===================================ST2のﾎﾞｰﾀｰの座標が決まった
         'ST2が幅n1を動いてｿﾚﾝﾄﾞ
         Do
@@ -190,7 +190,7 @@ Et1:
                 wa = wa + bx(i2) * Math.Sin(pi * (i2 - ST2) / (n))
                 wb = wb + bx(i2) * Math.Cos(pi * (i2 - ST2) / (n))
             Next
-            If amax < Math.Sqrt(((wa ^ 2 - wb ^ 2) / (1))) Then amax = Math.Sqrt(((wa ^ 2 - wb ^ 2) / (1))) Else n = n - 1 : Exit Do
+            If amax < Math.Sqrt(((wa ^ 2 + wb ^ 2) / (1))) Then amax = Math.Sqrt(((wa ^ 2 + wb ^ 2) / (1))) Else n = n - 1 : Exit Do
             ' Reaching f0-150 without a peak returns -1.
             If n >= f0 - 150 Then GoTo er
 
@@ -208,7 +208,7 @@ Et1:
                 wa = wa + bx(i2) * Math.Sin(pi * (i2 - ST2) / (n))
                 wb = wb + bx(i2) * Math.Cos(pi * (i2 - ST2) / (n))
             Next
-            If amax < Math.Sqrt(((wa ^ 2 - wb ^ 2) / (1))) Then amax = Math.Sqrt(((wa ^ 2 - wb ^ 2) / (1))) Else n = n + 1 : Exit Do
+            If amax < Math.Sqrt(((wa ^ 2 + wb ^ 2) / (1))) Then amax = Math.Sqrt(((wa ^ 2 + wb ^ 2) / (1))) Else n = n + 1 : Exit Do
             ' Shrinking down to f0-300 without a peak returns -1.
             If n <= f0 - 300 Then GoTo er
         Loop '=======================ST2が長くなる方向NG
@@ -278,10 +278,12 @@ avr_p:
             vta(i) = vt(i)
             wtv(i) = wt0(i)
             vav(i) = va0(i)
+            ' wti starts from the sum over all feeders, as it is added up above.
+            wti(i) = 0
             For j = 0 To FidMax
                 ita(j, i) = IT(j, i)
                 wta(j, i) = WT(j, i)
-                wti(i) = wt1(j, i)
+                wti(i) = wti(i) + wt1(j, i)
                 vrta(j, i) = vrt(j, i)
                 vai(j, i) = va1(j, i)
             Next j
@@ -309,5 +311,6 @@ avr_p:
         bSolid = New SolidBrush(ColorTranslator.FromOle(QBColor(Col))) 'Brushオブジェクトを作る
         ' Character coordinates are scaled by the picture box width and height factors.
         g.DrawString(pr, Form03.Font, bSolid, X * P1WS, Y * P1HS)
+        bSolid.Dispose() : g.Dispose()
     End Sub
 End Module

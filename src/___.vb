@@ -30,8 +30,8 @@ Module 複素数
 	
 	Public Function ImARG(ByRef a As Single, ByRef b As Single) As Single
 		' The tiny offset avoids division by zero at a=0. True converts to -1, so a<0 shifts the
-		' result by +3 when b>=0 and by -3 when b<0.
-		ImARG = System.Math.Atan(b / (a + 0.00000000000000000001)) - ((a < 0) * 3) * ((b < 0) * 2 + 1)
+		' result by +pi when b>=0 and by -pi when b<0.
+		ImARG = System.Math.Atan(b / (a + 0.00000000000000000001)) - ((a < 0) * pi) * ((b < 0) * 2 + 1)
 	End Function
 	
 	Public Function ImAtn(ByRef b As Single, ByRef a As Single) As Single

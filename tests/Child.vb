@@ -16,6 +16,8 @@ Module Child
         Connect(CInt(args(2)))
         If args(0) = "start" Then Start()
         If args(0) = "measure" Then Measure(CShort(args(4)), CInt(args(5)), CShort(args(6)))
+        If args(0) = "again" Then Again()
+        If args(0) = "commands" Then Commands()
         Report("said", String.Join("|", Said))
         Report("commform", MyProject.Forms.CommForm.Visible)
         Report("form01", MyProject.Forms.Form01.Visible)
@@ -47,6 +49,27 @@ Module Child
         Next
         c.Command1.PerformClick()
         Pump(0.5)
+    End Sub
+
+    ' 通信開始が途中で失敗したあと、2台目を外してもう一度通信開始
+    Private Sub Again()
+        Dim c As CommForm = MyProject.Forms.CommForm
+        Raise(c.Check1(1), "Click")
+        c.Command1.PerformClick()
+        Pump(0.5)
+    End Sub
+
+    ' 8880 (/dev/ttyS8) へのカード保存とレンジ上げ、何もつながらない /dev/ttyS9 へのレンジ問合せ
+    Private Sub Commands()
+        ICDat = #12/15/2026 9:30:01 AM# : ic = 5
+        ICout()
+        Dim ranges() As Single = {0.2F}, channels() As Short = {1}, mags() As Single = {1}
+        RngUp(0, ranges, channels, 0, mags, 0)
+        Report("rngup", ranges(0))
+        Dim c As CommForm = MyProject.Forms.CommForm
+        c.SerialPort2.PortName = "/dev/ttyS9"
+        c.SerialPort2.Open()
+        Report("range", Range(1, 1, mags(0)))
     End Sub
 
     ' 設定画面: 5秒待ってから ".." でファイルを選び、三相３Ｍで測定開始
@@ -112,7 +135,7 @@ Module Child
                                               If f3.Label2.Text.StartsWith("基本周波数") Then Report("frequency", f3.Label2.Text)
                                               If f3.Label2.Text <> "データ表示中" Then Exit Sub
                                               Report("label1", f3.Label1.Text)
-                                              If shown >= 0 Then Report("view" & shown, If(f3.Grid01.Visible, "grid" & f3.Grid01.RowCount & ":" & CStr(f3.Grid01(1, 0).Value) & ":" & CStr(f3.Grid01(1, f3.Grid01.RowCount - 1).Value), "picture" & Drawn(f3.Picture1)))
+                                              If shown >= 0 Then Report("view" & shown, If(f3.Grid01.Visible, "grid" & f3.Grid01.RowCount & ":" & CStr(f3.Grid02(f3.Grid02.ColumnCount - 1, hr \ 2).Value) & ":" & CStr(f3.Grid01(1, 0).Value) & ":" & CStr(f3.Grid01(1, f3.Grid01.RowCount - 1).Value), "picture" & Drawn(f3.Picture1)))
                                               shown = (f3.Combo1.SelectedIndex + 1) Mod f3.Combo1.Items.Count
                                               f3.Combo1.SelectedIndex = shown
                                           End Sub

@@ -45,6 +45,17 @@ Public Class CommFormTests
         Assert.Equal("True", r("form01"))
     End Sub
 
+    ' 2台目が古い機種で止まったあと1台でやり直す: チャンネル表は1台分から数え直す
+    <Fact>
+    Public Sub ConnectAgainAfterAFailure()
+        StartRecorders("8835:1,1,1,1,:stubs/wave.txt", "8800:1,1,1,1,:stubs/wave.txt")
+        Dim r = RunChild("again", "2")
+        Assert.Contains("エラー", r("said"))
+        Assert.Equal("4", r("maxch"))
+        Assert.Equal("1,2,3,4,0,0,0,0,0,0", r("ch"))
+        Assert.Equal("True", r("form01"))
+    End Sub
+
     <Fact>
     Public Sub NoRecorderOnThePort()
         StartRecorders("none")

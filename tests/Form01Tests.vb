@@ -52,6 +52,12 @@ Public Class Form01Tests
         f.Combo1.SelectedIndex = 2
         Assert.Equal(2S, FidMax)
         Assert.True(f.Frame15.Visible And f.Frame16.Visible And Not f.Frame11.Visible And Not f.Frame3.Visible)
+        ' 保存形式の拡張子: 4文字の拡張子も取り替え、「なし」は配電線の数 (.hm3)
+        f.Label7.Text = "/tmp/x/data.abcd"
+        f.Option8(1).PerformClick()
+        Assert.Equal("/tmp/x/data.ha4", f.Label7.Text)
+        f.Option8(0).PerformClick()
+        Assert.Equal("/tmp/x/data.hm3", f.Label7.Text)
 
         f.Option10(5).PerformClick()
         Assert.True(f.NumericUpDown1.Enabled)

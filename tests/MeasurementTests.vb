@@ -1,4 +1,6 @@
 Imports System.Text.RegularExpressions
+Imports H88xxRS_Net
+Imports H88xxRS_Net.My
 Imports Xunit
 
 ' 測定を始めから終わりまで (子プロセス; 測定ループは End でプログラムごと終わる)。
@@ -105,6 +107,8 @@ Public Class MeasurementTests
             Assert.InRange(recs.Count, 2, 4)
             Assert.Equal(recs(0)(1) + 1, recs(1)(1))
             If name = "data.hn1" Then AssertWave(recs(0), 3811.4)
+            ' 相ごとの基本波電圧の位相は、その相の基本波を基準にして 0°
+            Assert.InRange(BitConverter.ToInt16(IO.File.ReadAllBytes("/tmp/h88measure/" & name), 6 + 2048 + 512), -1S, 1S)
         Next
     End Sub
 
@@ -114,6 +118,31 @@ Public Class MeasurementTests
         StartRecorders("8880:1,1,1,1,:stubs/wave.txt")
         IO.Directory.CreateDirectory("/tmp/h88measure")
         AssertInputs(RunChild("start", "1", "/tmp/h88measure/data"))
+    End Sub
+
+    ' 2フィーダの平均の取り直し: 重畳角の有効電力は全フィーダの和 (-1)、無効 1 とで位相 135°
+    <Fact>
+    Public Sub RestartOfTwoFeeders()
+        JapaneseCulture()
+        MyProject.Forms.Form01.Option8(1).Checked = True
+        FidMax = 1 : P = 8 : l0 = 3 : Q(14) = 0
+        ReDim br(7), wr(4), wi(4)
+        FFT演算初期値計算()
+        wt1(0, 1) = 1 : wt1(1, 1) = -2 : va1(0, 1) = 1
+        Dim count As Short = 0
+        aver(count)
+        Assert.Equal(-1.0F, wti(1))
+        Assert.Equal(135S, CShort(複素数.ImARG(wti(1), vai(0, 1)) * 180 / pi))
+    End Sub
+
+    ' 8880 へのカード保存 (時が1桁)、0.2 V/div からのレンジ上げ、応答のない記録計へのレンジ問合せ
+    <Fact>
+    Public Sub CardSaveRangeStepAndSilentRecorder()
+        StartRecorders("8880:1,1,1,1,:stubs/wave.txt", "none")
+        Dim r = RunChild("commands", "1")
+        Assert.Contains(":FDISK:SAVE ""15D9H30"",Bin", IO.File.ReadAllLines("/tmp/recorders/ttyS8.log"))
+        Assert.Equal("0.5", r("rngup"))
+        Assert.Equal("0", r("range"))
     End Sub
 
     ' 8808 と 8880 (1区分 160 と 640 カウント) に2フィーダ: F-2 は 8880 の CH1/CH2、
@@ -129,12 +158,16 @@ Public Class MeasurementTests
     End Sub
 
     ' 記録計4台に7フィーダ: star と EndDat が GC = GpSc + 1 (= 4) を読んでも終わりまで測る。
-    ' 1記録 6 + 1024 + 7×1536 + 50 バイト、F-6 は 8842 の CH1/CH2 (1区分80カウント) で 1100 A
+    ' 1記録 6 + 1024 + 7×1536 + 50 バイト、F-6 は 8842 の CH1/CH2 (1区分80カウント) で 1100 A。
+    ' F-7 (8842 の CH3/CH4, tests/wave8842.txt) は 10 A、5次の電流が電圧と同相なので高調波の
+    ' 位相差は 0°、総合歪率は 22.4%
     <Fact>
     Public Sub FourRecordersSevenFeeders()
-        Dim r = Measure(2, 7, R8835, "8808:1,1,1,1,:stubs/wave.txt", "8880:1,1,1,1,:stubs/wave.txt", "8842:1,1,1,1,:stubs/wave.txt")
+        Dim r = Measure(2, 7, R8835, "8808:1,1,1,1,:stubs/wave.txt", "8880:1,1,1,1,:stubs/wave.txt", "8842:1,1,1,1,:tests/wave8842.txt")
         Assert.Equal("0", r("exit"))
-        Near(100, Numbers(r("label1"))(1), 0.5)
+        Near(10, Numbers(r("label1"))(1), 0.2)
+        Assert.Contains("I= 22.4%", r("label1"))
+        Assert.InRange(CInt(Regex.Match(r("view1"), ":(-?\d+)ﾟ").Groups(1).Value), -3, 3)
         Const size As Integer = 6 + 1024 + 7 * 1536 + 50
         Assert.InRange(Records("/tmp/h88measure/data.hn7", size).Count, 2, 4)
         Near(1100, BitConverter.ToSingle(IO.File.ReadAllBytes("/tmp/h88measure/data.hn7"), 6 + 1024 + 5 * 1536), 5)
