@@ -7,8 +7,6 @@ Partial Module Module1
         Dim i04 As Short
         Dim i05 As Short
         Dim i06 As Short
-        Dim i07 As Short
-        Dim i08 As Short
         Dim i09 As Short
         Dim i10 As Short
         Dim i11 As Short
@@ -19,15 +17,8 @@ Partial Module Module1
         Dim j As Short
         Dim k As Short
 
-        Dim FQT01 As Short
-        Dim FQT02 As Short
-        Dim FQT03 As Short
-        Dim FQT04 As Short
-        Dim FQT05 As Short
-
-        Dim fx, fx0, fx1, fy, fy0, fy1 As Single
+        Dim fx, fx1, fy, fy0, fy1 As Single
         Dim FQTS As String
-        Dim DPx, DPy As Short
 
         Dim X(5) As Single
         Dim Y(5) As Single

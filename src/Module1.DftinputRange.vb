@@ -9,8 +9,6 @@ Partial Module Module1
         Dim Ptr() As Short
         Dim b As Short
         Dim c As Short
-        Dim tS As String
-        Dim d4 As Short
         Dim d4Over As Short
 
         If BiTyp(GP) = 0 Then '8bit形式
@@ -133,8 +131,6 @@ label100:
     '       データのレンジを求める
     '----------------------------------------
     Function Range(ByRef G As Short, ByRef GP As Object, ByRef b As Single) As Object 'R001
-        Dim Rang As Single
-        Dim d As Single
         Dim tR As String
         Dim Timer As Single
 
@@ -191,8 +187,7 @@ label100:
     Sub GrIprint(ByRef x0 As Single, ByRef y0 As Single, ByRef kcha As String, ByRef hm As Single)
         '縦軸をhm回（総数 A T A A AAA)
         '　横軸はI、縦軸には電流をS F,iにより自動で割り振り表示するサブ
-        Dim a As Short, b As Short, i As Short, y As Short, k As Short, n As Short, hm1 As Short, g1 As Single, k1 As Long, k2 As Single, g As Short
-        Dim hs1 As Short
+        Dim a As Short, b As Short, i As Short, y As Short, g1 As Single, k1 As Long, k2 As Single, g As Short
 
         a = CShort(x0 + 100)
         b = CShort(y0 - 147)
@@ -259,7 +254,6 @@ label100:
         Dim k1 As Short
         Dim L4 As Short
         Dim G4 As Short
-        Dim th As Single
         Dim th0 As Single
         Dim ii As Short
         Dim N4 As Single

@@ -10,7 +10,7 @@ Partial Module Module1
 	''' if mm(1) is 31.
 	''' </summary>
 	Public Function Datset(ByRef stim As Short, ByRef dtf As Object, ByRef htf As Object) As Object
-		Dim stm, thh, dmk, tmm, s, t As String
+		Dim stm, thh, dmk, tmm, t As String
 		Dim nyy, nmm, nddd, nhh, nmn As Short
 		stm = Mid(dtf, 1, 2)
         tmm = Mid(dtf, 4, 2)
@@ -36,11 +36,10 @@ Partial Module Module1
     End Function
 
     Public Sub DatSave(ByRef acunt As Object)
-        Dim YYMMDD, abdat, FL As Single
-        Dim HHMM, i, timect As Short
+        Dim YYMMDD, FL As Single
+        Dim HHMM, i As Short
         Dim posi As Short
-        Dim stm As String
-        Dim k2 As Object, k1 As Short
+        Dim k2 As Object
         Dim F_stata As Boolean
 
         YYMMDD = Val(VB6.Format(StartDat, "yymmdd"))
@@ -195,8 +194,6 @@ Partial Module Module1
         Dim myPoints(P) As Point
         Dim kx, ddg, k1 As Short
         Dim hz As Short
-        Dim sck As String
-        Dim say, ik As Short
         ' Type 3 instruments are drawn at a quarter of the height.
         If BiTyp(0) = 3 Then
             hz = 4
@@ -245,7 +242,7 @@ Partial Module Module1
         Dim myPoints(P) As Point
         Dim kx, ddg, k1 As Short
         Dim hz, n1, dv As Short
-        Dim buf, sck As String
+        Dim buf As String
         Dim say, ik As Short
         If BiTyp(0) = 3 Then
             hz = 4
@@ -284,8 +281,8 @@ Partial Module Module1
     End Sub
 
     Public Sub Grprint(ByRef x0 As Single, ByRef y0 As Single, ByRef kcha As String, ByRef hm As Single, ByRef vh() As Single)
-        Dim i, j, k, m As Short
-        Dim yn, ny, h1 As Single
+        Dim i, j, k As Short
+        Dim yn, h1 As Single
         Dim kx As Short
         Dim ky As Short
         Dim tex As String
@@ -342,7 +339,7 @@ Partial Module Module1
 
 
     Public Sub ICout()
-        Dim id, i, j, posi As Short
+        Dim id, i, posi As Short
         Dim fnam, kchn, tim As String
         posi = InStr(ICDat, ":")
         id = InStr(ICDat, " ")
