@@ -671,7 +671,7 @@ Friend Class Form02
         ' CShort(True) is -1, so when the arrow points right PI is subtracted. Theta then points
         ' from the head back toward the tail, and the two 50-twip barbs at ±0.5 rad fan out from
         ' it. The tiny addend keeps a vertical arrow (x2 = x1) from dividing by zero.
-        Theta = Atan(CDbl(y2 - y1) / ((x2 - x1) + 0.00000000000000000001)) + CShort(x2 >= x1) * PI
+        Theta = Atan((y2 - y1) / ((x2 - x1) + 0.00000000000000000001)) + CShort(x2 >= x1) * PI
         L = 0
 
         F2_Lin(x2, Ya2, x2 + 50 * Cos(Theta + 0.5), Ya2 - 50 * Sin(Theta + 0.5), L, c)

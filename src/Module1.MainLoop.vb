@@ -241,9 +241,9 @@ LP7:
                     ' CShort(True) is -1, so pi is added to the angle when aV is negative. The
                     ' 1E-20 keeps the division finite when aV is zero.
                     If dVh = 1 Then V1r(DAT0) = Math.Atan(bV(DAT0, dVh) / (aV(DAT0, dVh) + 1E-20#)) - CShort(aV(DAT0, dVh) < 0S) * pi
-                    VDt(dVh, DAT0) = CSng(Math.Sqrt(aV(DAT0, dVh) ^ 2 + bV(DAT0, dVh) ^ 2))
+                    VDt(dVh, DAT0) = Math.Sqrt(aV(DAT0, dVh) ^ 2 + bV(DAT0, dVh) ^ 2)
                     For DATA5 = 0 To FidMax
-                        IDt(DATA5, dVh, DAT0) = CSng(Math.Sqrt(aI(DATA5, DAT0, dVh) ^ 2 + bI(DATA5, DAT0, dVh) ^ 2))
+                        IDt(DATA5, dVh, DAT0) = Math.Sqrt(aI(DATA5, DAT0, dVh) ^ 2 + bI(DATA5, DAT0, dVh) ^ 2)
                     Next
                     vsum = vsum + VDt(dVh, DAT0)
                     For DATA5 = 0 To FidMax : IDdc(DATA5) = IDdc(DATA5) + IDt(DATA5, dVh, DAT0) : Next DATA5
@@ -278,7 +278,7 @@ LP7:
                 If Q(2) = 4 Then
                     VDt(dVh, 2) = Math.Sqrt(aV(2, dVh) ^ 2 + bV(2, dVh) ^ 2)
                     vsum = vsum + VDt(dVh, 2)
-                    For DATA5 = 0 To FidMax : IDt(DATA5, dVh, 2) = CSng(Math.Sqrt(aI(DATA5, 2, dVh) ^ 2 + bI(DATA5, 2, dVh) ^ 2))
+                    For DATA5 = 0 To FidMax : IDt(DATA5, dVh, 2) = Math.Sqrt(aI(DATA5, 2, dVh) ^ 2 + bI(DATA5, 2, dVh) ^ 2)
                         IDdc(DATA5) = IDdc(DATA5) + IDt(DATA5, dVh, 2)
                     Next DATA5
                     If dVh = 1 Then V1r(2) = Math.Atan(bV(2, dVh) / (aV(2, dVh) + 1E-20#)) - CShort(aV(2, dVh) < 0S) * pi
@@ -347,7 +347,7 @@ LP7:
                 Next DAT1
             Next DAT0
             For DAT1 = 0 To FidMax : iht(DAT1) = Math.Sqrt(iht(DAT1)) : Next DAT1
-            vht = Math.Sqrt(CDbl(vht))
+            vht = Math.Sqrt(vht)
 
             ' Example: WT 2500 is shown as "2.500k".
             If WT(FedCh, 1) > 1000000 Or vrt(FedCh, 1) > 1000000 Then

@@ -371,7 +371,7 @@ Re30:
                     c = -180
                 End If
 
-                rt0(LE) = CShort(Atan(iv / (rv + 0.00000000000000000001)) * 180 / pi + c)
+                rt0(LE) = Atan(iv / (rv + 0.00000000000000000001)) * 180 / pi + c
 
                 wt0(LE) = rv
                 va0(LE) = iv

@@ -240,8 +240,8 @@ Partial Module Module1
         Dim i1x, i1y, i3x, i3y, x0_PB, y0_PB, ibL As Short
         ' Room for indices 0..4, so k0 may be 0 or 1 only.
         ReDim vea(4)
-        y0_PB = CShort(y0 + vbL / 1.732)
-        ibL = CShort(vbL / 2)
+        y0_PB = y0 + vbL / 1.732
+        ibL = vbL / 2
         For i = 0 To k0 * 2 + 1
             ' 10^-20 prevents division by zero; True is -1 in VB, so a negative real part
             ' subtracts pi to move the angle into the left half-plane.
@@ -271,46 +271,46 @@ Partial Module Module1
         iwx = Math.Cos(vea(2) + becr) * vbL * uv3
         iwy = Math.Sin(vea(2) + becr) * vbL * uv3
         'ｃ１２相，U群基線端子の補正
-        x0_PB = CShort(x0 - (ivx + iwx) / 3)
+        x0_PB = x0 - (ivx + iwx) / 3
         ' Shifts the origin back by a third of V1+V3 so the centroid of the triangle lies at (x0,
         ' y0_PB). y0 is ByRef, so the caller sees the new value.
-        y0 = CShort(y0_PB - (ivy + iwy) / 3)
+        y0 = y0_PB - (ivy + iwy) / 3
         xx = x0_PB
         yy = y0
         color = 10
-        xx1 = CShort(xx + Math.Cos(vea(0) + becr) * vbL * uv1)
-        yy1 = CShort(yy + Math.Sin(vea(0) + becr) * vbL * uv1)
+        xx1 = xx + Math.Cos(vea(0) + becr) * vbL * uv1
+        yy1 = yy + Math.Sin(vea(0) + becr) * vbL * uv1
         Call yajirusi(xx, yy, xx1, yy1, color, 0)
         vb = xx1 : ib = yy1
         xx = x0 : yy = y0_PB : color = 11
-        xx1 = CShort(xx + Math.Cos(vea(1) + becr) * ibL * ia1)
-        yy1 = CShort(yy + Math.Sin(vea(1) + becr) * ibL * ia1)
+        xx1 = xx + Math.Cos(vea(1) + becr) * ibL * ia1
+        yy1 = yy + Math.Sin(vea(1) + becr) * ibL * ia1
         Call yajirusi(xx, yy, xx1, yy1, color, 0)
-        i1x = CShort(Math.Cos(vea(1) + becr) * ibL * ia1)
-        i1y = CShort(Math.Sin(vea(1) + becr) * ibL * ia1)
+        i1x = Math.Cos(vea(1) + becr) * ibL * ia1
+        i1y = Math.Sin(vea(1) + becr) * ibL * ia1
 
         If k0 > 0 Then
             xx = x0_PB
             yy = y0
             color = 12
-            xx1 = CShort(xx + Math.Cos(vea(2) + becr) * vbL * uv3)
-            yy1 = CShort(yy + Math.Sin(vea(2) + becr) * vbL * uv3)
+            xx1 = xx + Math.Cos(vea(2) + becr) * vbL * uv3
+            yy1 = yy + Math.Sin(vea(2) + becr) * vbL * uv3
             Call yajirusi(xx, yy, xx1, yy1, color, 0)
             xa0 = xx1 : ya0 = yy1
             xx = x0
             yy = y0_PB
             color = 13
-            xx1 = CShort(xx + Math.Cos(vea(3) + becr) * ibL * ia3)
-            yy1 = CShort(yy + Math.Sin(vea(3) + becr) * ibL * ia3)
+            xx1 = xx + Math.Cos(vea(3) + becr) * ibL * ia3
+            yy1 = yy + Math.Sin(vea(3) + becr) * ibL * ia3
             Call yajirusi(xx, yy, xx1, yy1, color, 0)
-            i3x = CShort(Math.Cos(vea(3) + becr) * ibL * ia3)
-            i3y = CShort(Math.Sin(vea(3) + becr) * ibL * ia3)
+            i3x = Math.Cos(vea(3) + becr) * ibL * ia3
+            i3y = Math.Sin(vea(3) + becr) * ibL * ia3
         End If
 
         'U,W相和枝振
         If Q(2) = 2 Or Q(2) = 4 Then   '直列接続の時
             ' F3_Lin takes y counted from the other edge, hence 400 - y.
-            Call Form03.F3_Lin(vb, CShort(400 - ib), xa0, CShort(400 - ya0), F03_Ds, 8, "")
+            Call Form03.F3_Lin(vb, 400 - ib, xa0, 400 - ya0, F03_Ds, 8, "")
             yy = y0_PB
             color = 6
             ' -(I1 + I3) draws the third current, whose phasors sum to zero.
@@ -319,9 +319,9 @@ Partial Module Module1
             Call yajirusi(xx, yy, xx1, yy1, color, 2)
             ' F03_Ds is shared; it is set to 2 for these three lines and then restored to 0.
             F03_Ds = 2
-            Call Form03.F3_Lin(x0, CShort(400 - y0_PB), vb, CShort(400 - ib), F03_Ds, 11, "")
-            Call Form03.F3_Lin(x0, CShort(400 - y0_PB), xa0, CShort(400 - ya0), F03_Ds, 13, "")
-            Call Form03.F3_Lin(x0, CShort(400 - y0_PB), x0_PB, CShort(400 - y0), F03_Ds, 6, "")
+            Call Form03.F3_Lin(x0, 400 - y0_PB, vb, 400 - ib, F03_Ds, 11, "")
+            Call Form03.F3_Lin(x0, 400 - y0_PB, xa0, 400 - ya0, F03_Ds, 13, "")
+            Call Form03.F3_Lin(x0, 400 - y0_PB, x0_PB, 400 - y0, F03_Ds, 6, "")
             F03_Ds = 0
         End If
 

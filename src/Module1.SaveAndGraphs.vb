@@ -213,10 +213,10 @@ Partial Module Module1
             S1 = 120 - (Dat(y, 0) - bv0(k2)) / 500 * 128 / 2 / hz
             kx = 10 + 210 * k2
             cha(F03_Col, kx, 10, "V" & Mid(Str(k2 + 1), 2, 1))
-            myPoints(0).X = CInt(kx) : myPoints(0).Y = CInt(S1)
+            myPoints(0).X = kx : myPoints(0).Y = S1
             For i = 1 To P
                 S1 = 120 - (Dat(y, i) - (av0(k2) * Sin(2 * pi * i / P)) - bv0(k2) * Cos(2 * pi * i / P)) / 500 * 128 / 2 / hz
-                myPoints(i).X = kx + i / P * 200 : myPoints(i).Y = CInt(S1)
+                myPoints(i).X = kx + i / P * 200 : myPoints(i).Y = S1
             Next
             gg.DrawLines(myPen, myPoints)
 
@@ -225,10 +225,10 @@ Partial Module Module1
             S1 = 270 - (Dat(y, 0) - bI0(FedCh, k2)) / 500 * 128 / 2 / ddg
             kx = 10 + 210 * k2
             cha(F03_Col, kx, 160, "I" & Mid(Str(k2 + 1), 2, 1))
-            myPoints(0).Y = CInt(S1)
+            myPoints(0).Y = S1
             For i = 1 To P
                 S1 = 270 - (Dat(y, i) - (aI0(FedCh, k2) * Sin(2 * pi * i / P)) - bI0(FedCh, k2) * Cos(2 * pi * i / P)) / 500 * 128 / 2 / ddg
-                myPoints(i).X = kx + i / P * 200 : myPoints(i).Y = CInt(S1)
+                myPoints(i).X = kx + i / P * 200 : myPoints(i).Y = S1
             Next
             gg.DrawLines(myPen, myPoints)
         Next
@@ -270,10 +270,10 @@ Partial Module Module1
                 S1 = k1 - Dat(y, 0) / 500 * 128 / 2 / dv
                 kx = 10 + 210 * k2
                 cha(F03_Col, kx, k1 - 110, buf & Mid(Str(k2 + 1), 2, 1))
-                myPoints(0).X = CInt(kx) : myPoints(0).Y = CInt(S1)
+                myPoints(0).X = kx : myPoints(0).Y = S1
                 For i = 1 To P
                     S1 = k1 - Dat(y, i) / 500 * 128 / 2 / dv
-                    myPoints(i).X = kx + i / P * 200 : myPoints(i).Y = CInt(S1)
+                    myPoints(i).X = kx + i / P * 200 : myPoints(i).Y = S1
                 Next
                 gg.DrawLines(myPen, myPoints)
             Next
@@ -287,7 +287,7 @@ Partial Module Module1
         Dim ky As Short
         Dim tex As String
 
-        kx = CShort(x0 + 100) : ky = CShort(y0 - 147)
+        kx = x0 + 100 : ky = y0 - 147
         cha(F03_Col, kx, ky, kcha)
         Form03.F3_Lin(CShort(x0), CShort(y0), 250, -130, F03_Ds, F03_Col, "B")
 
@@ -302,16 +302,16 @@ Partial Module Module1
         If hm < 5 Then h1 = 1 : yn = 5
 		F03_Ds = 2
         For i = 0 To yn Step h1
-            k = CInt(i / yn * -130 + y0)
-            kx = CInt(x0 - 40)
-            ky = CInt(k - 8)
+            k = i / yn * -130 + y0
+            kx = x0 - 40
+            ky = k - 8
             tex = Str(i)
             cha(F03_Col, kx, ky, tex)
 		  Form03.F3_Lin(CInt(x0), k, CInt(x0 + 250), k, F03_Ds, 8, "")
 		Next
 		F03_Ds = 0
         For k = 2 To 49
-            kx = CInt(vh(k) / yn * -130)
+            kx = vh(k) / yn * -130
             ' Odd orders get wide bars and even orders narrow ones; the heights are negative so
             ' bars rise from y0.
             If k Mod 2 = 1 Then

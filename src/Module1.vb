@@ -72,7 +72,7 @@ Partial Module Module1
         'ST2は初期位置
 
         Dim n As Short, i As Short, lp As Short, m As Short, k As Short, n3 As Short
-        Dim cosx As Single, wa As Single, wb As Single, pi As Single, n8 As Single, avg As Single
+        Dim cosx As Single, wa As Single, wb As Single, pi2 As Single, n8 As Single, avg As Single
         ' Blocks reach at most f0+50+199 = f0+249, which is why bx is sized f0+300.
         Dim i2 As Short, cnt As Short, amax As Single, bx(f0 + 300) As Short
         Rs232cCont.RS_ByIN(Rs232cCont.RSAdrs(GP))
@@ -161,7 +161,7 @@ nono_h:     '採録したデータをバイナリー＊サインccomplementへ�
 Et1:
 
         'ST2の位置でのﾍｸﾄﾙ基本波の大きさを求める
-        pi = 3.1415926535# * 2
+        pi2 = 3.1415926535# * 2
         ' ST2 is ByRef, so the caller's value is always overwritten with 200.
         ST2 = 200
         n8 = 0
@@ -174,8 +174,8 @@ Et1:
         cosx = 0
         avg = 0
         For i2 = ST2 To ST2 + n - 1
-            wa = wa + bx(i2) * Math.Sin(pi * (i2 - ST2) / (n))
-            wb = wb + bx(i2) * Math.Cos(pi * (i2 - ST2) / (n))
+            wa = wa + bx(i2) * Math.Sin(pi2 * (i2 - ST2) / (n))
+            wb = wb + bx(i2) * Math.Cos(pi2 * (i2 - ST2) / (n))
         Next
         amax = Math.Sqrt(((wa ^ 2 + wb ^ 2) / (1)))
         '===================================ST2のﾎﾞｰﾀｰの座標が決まった
@@ -187,8 +187,8 @@ Et1:
             n = n + 1
             avg = 0
             For i2 = ST2 To ST2 + n - 1
-                wa = wa + bx(i2) * Math.Sin(pi * (i2 - ST2) / (n))
-                wb = wb + bx(i2) * Math.Cos(pi * (i2 - ST2) / (n))
+                wa = wa + bx(i2) * Math.Sin(pi2 * (i2 - ST2) / (n))
+                wb = wb + bx(i2) * Math.Cos(pi2 * (i2 - ST2) / (n))
             Next
             If amax < Math.Sqrt(((wa ^ 2 + wb ^ 2) / (1))) Then amax = Math.Sqrt(((wa ^ 2 + wb ^ 2) / (1))) Else n = n - 1 : Exit Do
             ' Reaching f0-150 without a peak returns -1.
@@ -205,8 +205,8 @@ Et1:
             n = n - 1
             avg = 0
             For i2 = ST2 To ST2 + n - 1
-                wa = wa + bx(i2) * Math.Sin(pi * (i2 - ST2) / (n))
-                wb = wb + bx(i2) * Math.Cos(pi * (i2 - ST2) / (n))
+                wa = wa + bx(i2) * Math.Sin(pi2 * (i2 - ST2) / (n))
+                wb = wb + bx(i2) * Math.Cos(pi2 * (i2 - ST2) / (n))
             Next
             If amax < Math.Sqrt(((wa ^ 2 + wb ^ 2) / (1))) Then amax = Math.Sqrt(((wa ^ 2 + wb ^ 2) / (1))) Else n = n + 1 : Exit Do
             ' Shrinking down to f0-300 without a peak returns -1.

@@ -35,8 +35,8 @@ Module 複素数
 	End Function
 	
 	Public Function ImAtn(ByRef b As Single, ByRef a As Single) As Single
-		' a<0 adds 3.1415925 for any b.
-		ImAtn = System.Math.Atan(b / (a + 0.00000000000000000001)) - (a < 0) * 3.1415925F
+		' a<0 adds pi for any b.
+		ImAtn = System.Math.Atan(b / (a + 0.00000000000000000001)) - (a < 0) * pi
 		
 	End Function
 End Module
