@@ -251,7 +251,7 @@ TRID:
 
                 If stsL > 0 Then
                     Debug.Print("要求err; ")
-                    smp = CShort(smpEd + 210)
+                    smp = smpEd + 210
                 Else
 
 retu:

@@ -189,8 +189,8 @@ label100:
         '　横軸はI、縦軸には電流をS F,iにより自動で割り振り表示するサブ
         Dim a As Short, b As Short, i As Short, y As Short, g1 As Single, k1 As Long, k2 As Single, g As Short
 
-        a = CShort(x0 + 100)
-        b = CShort(y0 - 147)
+        a = x0 + 100
+        b = y0 - 147
         cha(F03_Col, a, b, kcha)
         '「縦軸に対し電流　AAA」 ---ここまで
 

@@ -398,7 +398,7 @@ Re30:
                         c = -180
                     End If
 
-                    rt1(j, LE) = CShort(Atan(ReTotW(j) / (TotW(j) + 0.00000000000000000001)) * 180 / pi + c)
+                    rt1(j, LE) = Atan(ReTotW(j) / (TotW(j) + 0.00000000000000000001)) * 180 / pi + c
 
                     WT(j, LE) = SumW(j)
                     vrt(j, LE) = ReSumT(j)

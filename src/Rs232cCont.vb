@@ -99,7 +99,7 @@ Module Rs232cCont
 
 
         ' CShort throws if the CRLF lies past position 32767.
-        i = CShort(InStr(RS_RedDT(Adrs), vbCrLf))
+        i = InStr(RS_RedDT(Adrs), vbCrLf)
 
         If i > 0 Then
             RedDat = Left$(RS_RedDT(Adrs), i - 1)
@@ -116,7 +116,7 @@ Module Rs232cCont
             Do
                 System.Windows.Forms.Application.DoEvents()
 
-                i = CShort(InStr(RS_RedDT(Adrs), vbCrLf))
+                i = InStr(RS_RedDT(Adrs), vbCrLf)
 
                 If i > 0 Then
                     RedDat = Left$(RS_RedDT(Adrs), i - 1)
@@ -354,7 +354,7 @@ Module Rs232cCont
         ' Line mode works like RS_red, but returns "" on timeout instead of an error code.
         If Rs_inp_Mod(CH) = 0 Then
             System.Windows.Forms.Application.DoEvents()
-            i = CShort(InStr(RS_RedDT(CH), vbCrLf))
+            i = InStr(RS_RedDT(CH), vbCrLf)
             If i > 0 Then
                 RSdt = Left(RS_RedDT(CH), i - 1)
                 RS_RedDT(CH) = Mid$(RS_RedDT(CH), i + 2)
@@ -362,7 +362,7 @@ Module Rs232cCont
                 CommForm.Timer1.Enabled = True
                 Do
                     System.Windows.Forms.Application.DoEvents()
-                    i = CShort(InStr(RS_RedDT(CH), vbCrLf))
+                    i = InStr(RS_RedDT(CH), vbCrLf)
                     If i > 0 Then
                         RSdt = Left(RS_RedDT(CH), i - 1)
                         RS_RedDT(CH) = Mid$(RS_RedDT(CH), i + 2)
