@@ -227,8 +227,10 @@ Re30:
                     ' its own fundamental voltage angle.
                     If LE = 1 Then m = -複素数.ImARG(AV(LA, LE), bV(LA, LE))
 
-                    ' The rotated value is added into slot LA + 3, and this routine never resets
-                    ' that slot. It therefore accumulates over every pass of the outer loop.
+                    ' The rotated value is added into slot LA + 3, which DatSave3M clears after each
+                    ' record. Where aver restarts its sums on every pass (Q(14) other than 1), the
+                    ' slot restarts from this pass as well.
+                    If Q(14) <> 1 Then AV(LA + 3, LE) = 0 : bV(LA + 3, LE) = 0
                     AV(LA + 3, LE) = AV(LA + 3, LE) + 複素数.ImPRO(AV(LA, LE), bV(LA, LE), Cos(m * LE), Sin(m * LE))
                     bV(LA + 3, LE) = bV(LA + 3, LE) + 複素数.ImPROj(AV(LA, LE), bV(LA, LE), Cos(m * LE), Sin(m * LE))
                 Next
@@ -253,6 +255,7 @@ Re30:
 
                         ' Current uses the voltage's angle m, so current phase is measured
                         ' relative to the voltage of the same phase rather than to itself.
+                        If Q(14) <> 1 Then aI(j, LA + 3, LE) = 0 : bI(j, LA + 3, LE) = 0
                         bI(j, LA + 3, LE) = bI(j, LA + 3, LE) + 複素数.ImPROj(aI(j, LA, LE), bI(j, LA, LE), Cos(m * LE), Sin(m * LE))
                         aI(j, LA + 3, LE) = aI(j, LA + 3, LE) + 複素数.ImPRO(aI(j, LA, LE), bI(j, LA, LE), Cos(m * LE), Sin(m * LE))
                     Next

@@ -15,7 +15,7 @@ Module Child
         Pump(0.3)
         Connect(CInt(args(2)))
         If args(0) = "start" Then Start()
-        If args(0) = "measure" Then Measure(CShort(args(4)), CInt(args(5)), CShort(args(6)))
+        If args(0) = "measure" Then Measure(CShort(args(4)), CInt(args(5)), CShort(args(6)), CShort(args(7)))
         If args(0) = "again" Then Again()
         If args(0) = "commands" Then Commands()
         Report("said", String.Join("|", Said))
@@ -105,14 +105,15 @@ Module Child
         Return f2
     End Function
 
-    ' 測定: 種類 q2、期間 minutes 分、フィーダ feeders 本 (Form03 は最後のフィーダを表示)、
+    ' 測定: 種類 q2、期間 minutes 分、フィーダ feeders 本 (Form03 は最後のフィーダを表示)、保存形式 saveFormat、
     ' 保存・印刷・カード保存は1分ごと、波形ファイルあり。
     ' Form02 の結線確認を待ってＯＫ、あとは Form03 の測定ループが End で終わるまで回る
-    Private Sub Measure(ByVal q2 As Short, ByVal minutes As Integer, ByVal feeders As Short)
+    Private Sub Measure(ByVal q2 As Short, ByVal minutes As Integer, ByVal feeders As Short, ByVal saveFormat As Short)
         Dim f As Form01 = MyProject.Forms.Form01
         Pump(6)
         f.Combo1.SelectedIndex = feeders - 1
         f.Option2(q2).PerformClick()
+        f.Option7(saveFormat).PerformClick()
         f.Check1.Checked = True
         f.Option11(0).PerformClick()
         f.NumericUpDown2.Value = 1

@@ -9,12 +9,12 @@ Public Class MeasurementTests
     Private Const VoltageThd As Double = 4.472, CurrentThd As Double = 22.36
     Private Const R8835 As String = "8835:1,1,1,1,:stubs/wave.txt"
 
-    ' 記録計 recorders で種類 q2、フィーダ feeders 本の2分間の測定
-    Private Shared Function Measure(ByVal q2 As Integer, ByVal feeders As Integer, ParamArray recorders() As String) As Dictionary(Of String, String)
+    ' 記録計 recorders で種類 q2、フィーダ feeders 本、保存形式 saveFormat (0 平均値、1 瞬時値) の2分間の測定
+    Private Shared Function Measure(ByVal q2 As Integer, ByVal feeders As Integer, ByVal saveFormat As Integer, ParamArray recorders() As String) As Dictionary(Of String, String)
         StartRecorders(recorders)
         IO.Directory.CreateDirectory("/tmp/h88measure")
         For Each old As String In IO.Directory.GetFiles("/tmp/h88measure") : IO.File.Delete(old) : Next
-        Return RunChild("measure", CStr(recorders.Length), "/tmp/h88measure/data", CStr(q2), "2", CStr(feeders))
+        Return RunChild("measure", CStr(recorders.Length), "/tmp/h88measure/data", CStr(q2), "2", CStr(feeders), CStr(saveFormat))
     End Function
 
     ' 1記録: 日付(Single)、時分(Short)、256次の電圧(Single)、電流(Single) …
@@ -62,7 +62,7 @@ Public Class MeasurementTests
 
     <Fact>
     Public Sub MainLoopFromStartToEnd()
-        Dim r = Measure(2, 1, R8835)
+        Dim r = Measure(2, 1, 0, R8835)
         Assert.Equal("0", r("exit"))
         AssertInputs(r)
         Assert.True(CInt(r("picture")) > 50)
@@ -98,9 +98,9 @@ Public Class MeasurementTests
 
     <Fact>
     Public Sub MainLoop3MFromStartToEnd()
-        Dim r = Measure(4, 1, R8835)
+        Dim r = Measure(4, 1, 0, R8835)
         Assert.Equal("0", r("exit"))
-        ' 三相３Ｍ: 相電圧 6601.6/√3、相ごとのファイル
+        ' 三相３Ｍ (平均値): 相電圧 6601.6/√3、相ごとのファイル
         Near(3811.4, Numbers(r("label1"))(0), 5)
         For Each name As String In {"data.hn1", "data_2.hn1", "data_3.hn1"}
             Dim recs = Records("/tmp/h88measure/" & name, 6 + 1024 * 2 + 512 * 2)
@@ -110,6 +110,10 @@ Public Class MeasurementTests
             ' 相ごとの基本波電圧の位相は、その相の基本波を基準にして 0°
             Assert.InRange(BitConverter.ToInt16(IO.File.ReadAllBytes("/tmp/h88measure/" & name), 6 + 2048 + 512), -1S, 1S)
         Next
+        ' 瞬時値: 2つ目の記録も最後の回の値 (前の記録からの回の和ではない)
+        r = Measure(4, 1, 1, R8835)
+        Assert.Equal("0", r("exit"))
+        Near(3811.4, Records("/tmp/h88measure/data.hn1", 6 + 1024 * 2 + 512 * 2)(1)(2), 5)
     End Sub
 
     ' 8880 ひとつ (14ビット): 立上りゼロクロスでトリガして結線確認まで
@@ -149,7 +153,7 @@ Public Class MeasurementTests
     ' 155.6 V をクランプ 2 A レンジ (0.1) で 1100 A、実効値は高調波を含んで 1101.3 A
     <Fact>
     Public Sub TwoModelsTwoFeeders()
-        Dim r = Measure(2, 2, "8808:1,1,1,1,:stubs/wave.txt", "8880:1,1,1,1,:stubs/wave.txt")
+        Dim r = Measure(2, 2, 0, "8808:1,1,1,1,:stubs/wave.txt", "8880:1,1,1,1,:stubs/wave.txt")
         Assert.Equal("0", r("exit"))
         Dim summary() As Double = Numbers(r("label1"))
         Near(6601.6, summary(0), 5)
@@ -163,7 +167,7 @@ Public Class MeasurementTests
     ' 位相差は 0°、総合歪率は 22.4%
     <Fact>
     Public Sub FourRecordersSevenFeeders()
-        Dim r = Measure(2, 7, R8835, "8808:1,1,1,1,:stubs/wave.txt", "8880:1,1,1,1,:stubs/wave.txt", "8842:1,1,1,1,:tests/wave8842.txt")
+        Dim r = Measure(2, 7, 0, R8835, "8808:1,1,1,1,:stubs/wave.txt", "8880:1,1,1,1,:stubs/wave.txt", "8842:1,1,1,1,:tests/wave8842.txt")
         Assert.Equal("0", r("exit"))
         Near(10, Numbers(r("label1"))(1), 0.2)
         Assert.Contains("I= 22.4%", r("label1"))
